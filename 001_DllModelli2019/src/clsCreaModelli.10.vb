@@ -171,6 +171,7 @@ Partial Public Class clsCreaModelli
         FileP.ShowTextAt(337, 406, Dato(85))
         If Len(Dato(86)) > 12 Then
             FileP.UseFont(TipoC, 5)
+            FileP.ShowTextAt(337, 331, Dato(86))
         Else
             FileP.ShowTextAt(337, 329, Dato(86))
         End If
@@ -195,6 +196,7 @@ Partial Public Class clsCreaModelli
         FileP.ShowTextAt(365, 406, Dato(100))
         If Len(Dato(101)) > 12 Then
             FileP.UseFont(TipoC, 5)
+            FileP.ShowTextAt(365, 331, Dato(101))
         Else
             FileP.ShowTextAt(365, 329, Dato(101))
         End If
@@ -244,6 +246,7 @@ Partial Public Class clsCreaModelli
         FileP.ShowTextAt(416, 406, Dato(130))
         If Len(Dato(131)) > 12 Then
             FileP.UseFont(TipoC, 5)
+            FileP.ShowTextAt(416, 331, Dato(131))
         Else
             FileP.ShowTextAt(416, 329, Dato(131))
         End If

@@ -5,7 +5,6 @@ Imports ADODB
 Imports PDFCreatorPilotLib
 Imports PDFCreatorPilotLib.PDFCreatorPilot
 Imports System.Object
-Imports Microsoft.VisualBasic.CallType
 Partial Public Class clsCreaModelli
 
     ''' <summary>

@@ -85,12 +85,12 @@ Partial Public Class clsCreaModelli
         Doc.ShowTextAt(286, 774, Dato(38))
         Doc.ShowTextAt(286, 731, Dato(39))
         Doc.ShowTextAt(286, 610, Dato(40))
-        Doc.ShowTextAt(286, 537, Dato(41))
-        If Len(Dato(42)) > 12 Then
+        If Len(Dato(41)) > 12 Then
             Doc.UseFont(Cont, 7.5)
         End If
-        Doc.ShowTextAt(286, 465, Dato(42))
+        Doc.ShowTextAt(286, 537, Dato(41))
         Doc.UseFont(Cont, 8)
+        Doc.ShowTextAt(286, 465, Dato(42))
         Doc.ShowTextAt(286, 380, Dato(43))
         Doc.ShowTextAt(286, 280, Dato(44))
         Doc.ShowTextAt(286, 200, Dato(45))
@@ -190,12 +190,12 @@ Partial Public Class clsCreaModelli
         Doc.ShowTextAt(468, 774, Dato(108))
         Doc.ShowTextAt(468, 731, Dato(109))
         Doc.ShowTextAt(468, 610, Dato(110))
-        Doc.ShowTextAt(468, 537, Dato(111))
-        If Len(Dato(112)) > 12 Then
+        If Len(Dato(111)) > 12 Then
             Doc.UseFont(Cont, 7.5)
         End If
-        Doc.ShowTextAt(468, 465, Dato(112))
+        Doc.ShowTextAt(468, 537, Dato(111))
         Doc.UseFont(Cont, 8)
+        Doc.ShowTextAt(468, 465, Dato(112))
         Doc.ShowTextAt(468, 380, Dato(113))
         Doc.ShowTextAt(468, 280, Dato(114))
         Doc.ShowTextAt(468, 200, Dato(115))

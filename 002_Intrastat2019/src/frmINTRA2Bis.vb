@@ -491,7 +491,7 @@ Errore:
         End If
     End Function
 
-    Private Sub txtDato_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDato_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDato4.KeyPress, txtDato5.KeyPress, txtDato8.KeyPress, txtDato9.KeyPress, txtDato10.KeyPress
 
         If e.KeyChar = "." Then
             e.KeyChar = ","

@@ -295,7 +295,7 @@ ControllaDatiErr:
         If GestioneERRORE(Err.Number, Err.Description, Me.Text & " ControllaDati", False) <> "N" Then Resume Next
     End Function
 
-    Private Sub txtDato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDato4.KeyPress, txtDato5.KeyPress
         If e.KeyChar = "." Then e.KeyChar = ","
         If e.KeyChar = "-" Then e.KeyChar = Chr(0)
     End Sub

@@ -378,7 +378,7 @@ ERR_ControllaDati:
             Resume Next
         End If
     End Function
-    Private Sub txtDato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDato8.KeyPress, txtDato9.KeyPress
         If e.KeyChar = "." Then e.KeyChar = ","
         If e.KeyChar = "-" Then e.KeyChar = ""
     End Sub

@@ -1,0 +1,5 @@
+Public Class PlaceholderTest
+    <Fact> Public Sub Vuoto()
+        Assert.True(True)
+    End Sub
+End Class
