@@ -72,7 +72,7 @@ Partial Class frmINTRA1Quinquies
         'txtDato2
         '
         Me.txtDato2.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato2.Location = New System.Drawing.Point(261, 12)
+        Me.txtDato2.Location = New System.Drawing.Point(285, 12)
         Me.txtDato2.MaxLength = 6
         Me.txtDato2.Name = "txtDato2"
         Me.txtDato2.Size = New System.Drawing.Size(60, 20)
@@ -83,7 +83,7 @@ Partial Class frmINTRA1Quinquies
         '
         Me.cmdHelp2.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp2.Image = CType(resources.GetObject("cmdHelp2.Image"), System.Drawing.Image)
-        Me.cmdHelp2.Location = New System.Drawing.Point(327, 12)
+        Me.cmdHelp2.Location = New System.Drawing.Point(351, 12)
         Me.cmdHelp2.Name = "cmdHelp2"
         Me.cmdHelp2.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp2.TabIndex = 2
@@ -101,7 +101,7 @@ Partial Class frmINTRA1Quinquies
         '
         Me.cmbDato3.FormattingEnabled = True
         Me.cmbDato3.Items.AddRange(New Object() {"09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19"})
-        Me.cmbDato3.Location = New System.Drawing.Point(261, 38)
+        Me.cmbDato3.Location = New System.Drawing.Point(285, 38)
         Me.cmbDato3.Name = "cmbDato3"
         Me.cmbDato3.Size = New System.Drawing.Size(50, 21)
         Me.cmbDato3.TabIndex = 4
@@ -117,7 +117,7 @@ Partial Class frmINTRA1Quinquies
         'txtDato4
         '
         Me.txtDato4.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato4.Location = New System.Drawing.Point(261, 64)
+        Me.txtDato4.Location = New System.Drawing.Point(285, 64)
         Me.txtDato4.MaxLength = 6
         Me.txtDato4.Name = "txtDato4"
         Me.txtDato4.Size = New System.Drawing.Size(60, 20)
@@ -135,7 +135,7 @@ Partial Class frmINTRA1Quinquies
         'txtDato5
         '
         Me.txtDato5.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato5.Location = New System.Drawing.Point(261, 90)
+        Me.txtDato5.Location = New System.Drawing.Point(285, 90)
         Me.txtDato5.MaxLength = 5
         Me.txtDato5.Name = "txtDato5"
         Me.txtDato5.Size = New System.Drawing.Size(60, 20)
@@ -153,7 +153,7 @@ Partial Class frmINTRA1Quinquies
         'txtDato6
         '
         Me.txtDato6.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato6.Location = New System.Drawing.Point(261, 116)
+        Me.txtDato6.Location = New System.Drawing.Point(285, 116)
         Me.txtDato6.MaxLength = 2
         Me.txtDato6.Name = "txtDato6"
         Me.txtDato6.Size = New System.Drawing.Size(33, 20)
@@ -164,7 +164,7 @@ Partial Class frmINTRA1Quinquies
         '
         Me.cmdHelp6.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp6.Image = CType(resources.GetObject("cmdHelp6.Image"), System.Drawing.Image)
-        Me.cmdHelp6.Location = New System.Drawing.Point(300, 116)
+        Me.cmdHelp6.Location = New System.Drawing.Point(324, 116)
         Me.cmdHelp6.Name = "cmdHelp6"
         Me.cmdHelp6.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp6.TabIndex = 11
@@ -181,7 +181,7 @@ Partial Class frmINTRA1Quinquies
         'txtDato7
         '
         Me.txtDato7.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato7.Location = New System.Drawing.Point(261, 142)
+        Me.txtDato7.Location = New System.Drawing.Point(285, 142)
         Me.txtDato7.MaxLength = 12
         Me.txtDato7.Name = "txtDato7"
         Me.txtDato7.Size = New System.Drawing.Size(92, 20)
@@ -192,7 +192,7 @@ Partial Class frmINTRA1Quinquies
         '
         Me.cmdHelp7.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp7.Image = CType(resources.GetObject("cmdHelp7.Image"), System.Drawing.Image)
-        Me.cmdHelp7.Location = New System.Drawing.Point(359, 142)
+        Me.cmdHelp7.Location = New System.Drawing.Point(383, 142)
         Me.cmdHelp7.Name = "cmdHelp7"
         Me.cmdHelp7.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp7.TabIndex = 14
@@ -201,7 +201,7 @@ Partial Class frmINTRA1Quinquies
         'cmdControlloVAT
         '
         Me.cmdControlloVAT.Image = CType(resources.GetObject("cmdControlloVAT.Image"), System.Drawing.Image)
-        Me.cmdControlloVAT.Location = New System.Drawing.Point(397, 142)
+        Me.cmdControlloVAT.Location = New System.Drawing.Point(428, 142)
         Me.cmdControlloVAT.Name = "cmdControlloVAT"
         Me.cmdControlloVAT.Size = New System.Drawing.Size(135, 20)
         Me.cmdControlloVAT.TabIndex = 15
@@ -219,7 +219,7 @@ Partial Class frmINTRA1Quinquies
         'txtDenominazione
         '
         Me.txtDenominazione.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDenominazione.Location = New System.Drawing.Point(261, 168)
+        Me.txtDenominazione.Location = New System.Drawing.Point(285, 168)
         Me.txtDenominazione.MaxLength = 50
         Me.txtDenominazione.Name = "txtDenominazione"
         Me.txtDenominazione.Size = New System.Drawing.Size(275, 20)
@@ -236,7 +236,7 @@ Partial Class frmINTRA1Quinquies
         'txtDato8
         '
         Me.txtDato8.DecimalDigits = 0
-        Me.txtDato8.Location = New System.Drawing.Point(261, 194)
+        Me.txtDato8.Location = New System.Drawing.Point(285, 194)
         Me.txtDato8.MaxLength = 13
         Me.txtDato8.Name = "txtDato8"
         Me.txtDato8.Size = New System.Drawing.Size(98, 20)
@@ -256,7 +256,7 @@ Partial Class frmINTRA1Quinquies
         'txtDato9
         '
         Me.txtDato9.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato9.Location = New System.Drawing.Point(261, 220)
+        Me.txtDato9.Location = New System.Drawing.Point(285, 220)
         Me.txtDato9.MaxLength = 15
         Me.txtDato9.Name = "txtDato9"
         Me.txtDato9.Size = New System.Drawing.Size(92, 20)
@@ -276,7 +276,7 @@ Partial Class frmINTRA1Quinquies
         Me.dtpDato10.CustomFormat = "dd/MM/yy"
         Me.dtpDato10.DateFormat = Janus.Windows.CalendarCombo.DateFormat.Custom
         Me.dtpDato10.DropDownCalendar.VisualStyle = Janus.Windows.CalendarCombo.VisualStyle.Office2007
-        Me.dtpDato10.Location = New System.Drawing.Point(261, 246)
+        Me.dtpDato10.Location = New System.Drawing.Point(285, 246)
         Me.dtpDato10.Name = "dtpDato10"
         Me.dtpDato10.Size = New System.Drawing.Size(92, 20)
         Me.dtpDato10.TabIndex = 23
@@ -293,7 +293,7 @@ Partial Class frmINTRA1Quinquies
         'txtDato11
         '
         Me.txtDato11.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato11.Location = New System.Drawing.Point(261, 272)
+        Me.txtDato11.Location = New System.Drawing.Point(285, 272)
         Me.txtDato11.MaxLength = 5
         Me.txtDato11.Name = "txtDato11"
         Me.txtDato11.Size = New System.Drawing.Size(69, 20)
@@ -304,7 +304,7 @@ Partial Class frmINTRA1Quinquies
         '
         Me.cmdHelp11.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp11.Image = CType(resources.GetObject("cmdHelp11.Image"), System.Drawing.Image)
-        Me.cmdHelp11.Location = New System.Drawing.Point(336, 272)
+        Me.cmdHelp11.Location = New System.Drawing.Point(360, 272)
         Me.cmdHelp11.Name = "cmdHelp11"
         Me.cmdHelp11.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp11.TabIndex = 26
@@ -322,7 +322,7 @@ Partial Class frmINTRA1Quinquies
         '
         Me.cmbDato12.FormattingEnabled = True
         Me.cmbDato12.Items.AddRange(New Object() {"I - Istantanea", "R - A più riprese"})
-        Me.cmbDato12.Location = New System.Drawing.Point(261, 298)
+        Me.cmbDato12.Location = New System.Drawing.Point(285, 298)
         Me.cmbDato12.Name = "cmbDato12"
         Me.cmbDato12.Size = New System.Drawing.Size(118, 21)
         Me.cmbDato12.TabIndex = 28
@@ -339,7 +339,7 @@ Partial Class frmINTRA1Quinquies
         '
         Me.cmbDato13.FormattingEnabled = True
         Me.cmbDato13.Items.AddRange(New Object() {"A - Accredito", "B - Bonifico", "X - Altro"})
-        Me.cmbDato13.Location = New System.Drawing.Point(261, 324)
+        Me.cmbDato13.Location = New System.Drawing.Point(285, 324)
         Me.cmbDato13.Name = "cmbDato13"
         Me.cmbDato13.Size = New System.Drawing.Size(118, 21)
         Me.cmbDato13.TabIndex = 30
@@ -355,7 +355,7 @@ Partial Class frmINTRA1Quinquies
         'txtDato14
         '
         Me.txtDato14.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato14.Location = New System.Drawing.Point(261, 350)
+        Me.txtDato14.Location = New System.Drawing.Point(285, 350)
         Me.txtDato14.MaxLength = 2
         Me.txtDato14.Name = "txtDato14"
         Me.txtDato14.Size = New System.Drawing.Size(43, 20)
@@ -366,7 +366,7 @@ Partial Class frmINTRA1Quinquies
         '
         Me.cmdHelp14.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp14.Image = CType(resources.GetObject("cmdHelp14.Image"), System.Drawing.Image)
-        Me.cmdHelp14.Location = New System.Drawing.Point(310, 350)
+        Me.cmdHelp14.Location = New System.Drawing.Point(334, 350)
         Me.cmdHelp14.Name = "cmdHelp14"
         Me.cmdHelp14.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp14.TabIndex = 33
@@ -395,7 +395,7 @@ Partial Class frmINTRA1Quinquies
         Me.AcceptButton = Me.cmdOK
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(549, 419)
+        Me.ClientSize = New System.Drawing.Size(580, 419)
         Me.ControlBox = False
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdOK)
