@@ -127,7 +127,7 @@ ErroreGestito:
                     Dim Def() As String = Split(Parti(i), ":")
                     Riga &= Campo(rsD(Def(0)).Value, CInt(Def(1)), Def(2))
                     If Def(0).EndsWith("AMMONTAREEURO") Then
-                        Totale += Val(Right(Riga, 13)) * If(Sezione = 2 AndAlso rsD("C07SEGNO").Value & "" = "-", -1, 1)
+                        Totale += Val(Strings.Right(Riga, 13)) * If(Sezione = 2 AndAlso rsD("C07SEGNO").Value & "" = "-", -1, 1)
                     End If
                 Next
                 Righe.Add(Riga)
@@ -135,7 +135,7 @@ ErroreGestito:
             Loop
             rsD.Close()
             Dim Importo As String = Campo(Totale, 13, "9")
-            If Totale < 0 Then Importo = Left(Importo, 12) & Chr(Asc("p") + CInt(Right(Importo, 1)))
+            If Totale < 0 Then Importo = Strings.Left(Importo, 12) & Chr(Asc("p") + CInt(Strings.Right(Importo, 1)))
             Frontespizio &= Campo(Numero, 5, "9") & Importo
         Next
         Righe.Insert(0, Frontespizio)
@@ -151,11 +151,11 @@ ErroreGestito:
         Select Case Tipo
             Case "X", "D"
                 If Tipo = "D" Then Testo = If(IsDate(Valore), Format(CDate(Valore), "ddMMyy"), "")
-                Return Left(Testo & Space(Lunghezza), Lunghezza)
+                Return Strings.Left(Testo & Space(Lunghezza), Lunghezza)
         End Select
         Dim Numero As Double = If(IsNumeric(Testo), Math.Abs(Math.Round(CDbl(Testo), MidpointRounding.AwayFromZero)), 0)
         If Tipo = "A" Then Numero = Numero Mod 100
-        Return Right(New String("0"c, Lunghezza) & Format(Numero, "0"), Lunghezza)
+        Return Strings.Right(New String("0"c, Lunghezza) & Format(Numero, "0"), Lunghezza)
     End Function
 
 End Class
