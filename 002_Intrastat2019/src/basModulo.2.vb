@@ -1,4 +1,4 @@
-Partial Module basModulo
+Partial Public Module basModulo
 
     ''' <summary>
     ''' Arrotonda all'euro intero e restituisce il testo che CLng e CDbl rileggono (nessun separatore

@@ -618,7 +618,7 @@ Errori:
     ''' before it is shown.
     ''' </summary>
     Private Sub cmdRiepilogoTrimetri_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRiepilogoTrimetri.Click
-        Dim NewForm As New frmRiepilogoTrimestri
+        Dim NewForm As New frmRiepilogoAnno
 
         ' The code must be assigned before Show, so the new form has it when it loads.
         NewForm.CodAnaAziendaDaCercare = CodAnaAzienda

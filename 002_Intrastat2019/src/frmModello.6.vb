@@ -484,7 +484,7 @@ Partial Public Class frmModello
                 End Select
 
             Case "Verifica periodicità"
-                Dim fr As New frmRiepilogoTrimestri
+                Dim fr As New frmRiepilogoAnno
                 ' The company code is set before Show because the form loads during Show and may
                 ' need it then. A new instance is made on each call, owned by this form.
                 fr.CodAnaAziendaDaCercare = CodAnaAzienda

@@ -224,6 +224,7 @@ Namespace Janus.Windows.Ribbon
             End Get
             Set(value As Integer)
                 ospite.Width = value
+                pannello.MinimumSize = New Size(value, 16)
             End Set
         End Property
         Public Property Visible As Boolean

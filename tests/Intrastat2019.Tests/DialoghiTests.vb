@@ -135,6 +135,16 @@ Public Class DialoghiTests
         Assert.Equal(Salvato, basModulo.Dato(1))
     End Sub
 
+    <Theory>
+    <InlineData("129273398", "Codice IVA Corretto.")>
+    <InlineData("123456789", "Codice IVA errato.")>
+    Public Sub ControlloInLineaDelCodiceIVA(ByVal Codice As String, ByVal Atteso As String)
+        Apri(New frmINTRA1Bis)
+        C("txtDato2").Text = "DE" : C("txtDato3").Text = Codice
+        C("cmdControlloVAT").PerformClick()
+        Assert.Equal(Atteso, String.Join(" | ", Messaggi))
+    End Sub
+
     <Fact> Public Sub InserisciFatturaCopiaAcquirenteEFatturaEDataSoloConIlNumero()
         Dim Rigo() As String = {"", "", "999999", "19", "123", "1", "DE", "123456789", "900", "FT9", "05/03/19", "62011", "I - Istantanea", "A - Accredito", ""}
         Array.Copy(Rigo, basModulo.Dato, Rigo.Length)

@@ -9,21 +9,21 @@ Public Class ImportaTests
     Private Const Intestazione As String = "C01 PROGRESSIVO;C02 STATO;C03 CODICE IVA;C04 AMMONTARE EURO;C05 NATURA TRANS;C06 NOMENCLATURA;C07 MASSA NETTA;C08 UNITA SUPPLEMENTARI;C09 VAL STAT EURO;C10 CON CONS;C11 MODO TRASP;C12 PAESE DEST;C13 PROV ORIG"
 
     ' Base di prova, frmModello come INTRA-1 e frmImportaCSV aperta sopra.
-    Private Function Apri() As Intrastat2019.frmImportaCSV
+    Private Function Apri() As Form
         ApriBaseDiProva()
-        Moduli.frmModello.CostruisciModello("C")
-        Moduli.frmImportaCSV.Show()
-        Return Moduli.frmImportaCSV
+        Predefinita("frmModello").CostruisciModello("C")
+        Apri = Predefinita("frmImportaCSV")
+        Apri.Show()
     End Function
 
     Private Function Importa(ByVal Testo As String, ByVal EscludiPrimaRiga As Boolean) As RispostaDialoghi
-        Dim f As Intrastat2019.frmImportaCSV = Apri()
+        Dim f As Form = Apri()
         Dim Csv As String = Path.Combine(Cartella, "elenco.csv")
         File.WriteAllText(Csv, Testo)
-        f.optModello1.Checked = True
-        f.chkIntestazioneSuPrimaRigaCSV.Checked = EscludiPrimaRiga
+        Membro(f, "optModello1").Checked = True
+        Membro(f, "chkIntestazioneSuPrimaRigaCSV").Checked = EscludiPrimaRiga
         Importa = New RispostaDialoghi(Csv)
-        f.cmdImporta.PerformClick()
+        Membro(f, "cmdImporta").PerformClick()
         Importa.Dispose()
         f.Close()
     End Function
@@ -34,39 +34,38 @@ Public Class ImportaTests
     Public Sub ImportaRiempieLaGrigliaConRigheETotali(ByVal EscludiPrimaRiga As Boolean, ByVal Righe As Integer)
         Dim r As RispostaDialoghi = Importa(Intestazione & vbCrLf & "1;DE;123456789;1000;1;84713000;12;0;1000;E;3;DE;MI" & vbCrLf &
                                             "2;F R;12.345.678-901;500;1;8471.30.00;5;;500;E;3;FR;MI" & vbCrLf, EscludiPrimaRiga)
-        Dim m As Intrastat2019.frmModello = Moduli.frmModello
+        Dim m As Form = Predefinita("frmModello")
         Assert.Contains("Importazione terminata.", r.Messaggi)
-        Assert.Equal(Righe, m.rptcListaBis.RowCount)
-        Assert.Equal(CStr(Righe), m.lblBisNR.Text)
-        Assert.Equal(Intrastat2019.basModulo.ArrotondaImporto("1500"), m.lblBisAmmontare.Text)
+        Assert.Equal(Righe, Membro(m, "rptcListaBis").RowCount)
+        Assert.Equal(CStr(Righe), Membro(m, "lblBisNR").Text)
+        Assert.Equal("1500", Membro(m, "lblBisAmmontare").Text)
         m.Dispose()
     End Sub
 
     <Fact>
-    Public Sub UnFileConColonneInPiuORMenoERifiutato()
+    Public Sub UnFileConColonneInPiuOInMenoERifiutato()
         Dim r As RispostaDialoghi = Importa("1;DE;123456789;1000;1;84713000;12;0;1000;E;3;DE" & vbCrLf, False)
         Assert.Contains("Nel file sono presenti 12 colonne invece che le 13 richieste. File non conforme.", r.Messaggi)
-        Assert.Equal(0, Moduli.frmModello.rptcListaBis.RowCount)
-        Moduli.frmModello.Dispose()
+        Assert.Equal(0, Membro(Predefinita("frmModello"), "rptcListaBis").RowCount)
+        Predefinita("frmModello").Dispose()
     End Sub
 
     <Fact>
     Public Sub GeneraFileDiEsempioScriveLIntestazioneDiOgniModello()
-        Dim f As Intrastat2019.frmImportaCSV = Apri()
-        Dim Opzioni() As RadioButton = {f.optModello1, f.optModello2, f.optModello3, f.optModello4, f.optModello5, f.optModello6, f.optModello7, f.optModello8}
+        Dim f As Form = Apri()
         Dim Colonne() As Integer = {13, 11, 10, 14, 15, 12, 11, 15}
         For i As Integer = 0 To 7
             Dim Csv As String = Path.Combine(Cartella, "esempio" & i & ".csv")
-            Opzioni(i).Checked = True
+            Membro(f, "optModello" & (i + 1)).Checked = True
             Using New RispostaDialoghi(Csv)
-                f.cmdGeneraFileEsempio.PerformClick()
+                Membro(f, "cmdGeneraFileEsempio").PerformClick()
             End Using
             Dim Campi() As String = File.ReadAllText(Csv).Split(";"c)
             Assert.Equal(Colonne(i), Campi.Length)
             Assert.Equal("C01 PROGRESSIVO", Campi(0))
         Next
         f.Close()
-        Moduli.frmModello.Dispose()
+        Predefinita("frmModello").Dispose()
     End Sub
 
     <Fact>
@@ -79,22 +78,28 @@ Public Class ImportaTests
 End Class
 
 ''' <summary>
-''' Aiuto dei test di H-EXTRA: apre basModulo.Base su un file dati nuovo con l'azienda di prova.
-''' Moduli sono le istanze predefinite dei moduli del programma (per thread, come My.Forms).
+''' Aiuto dei test di importazione, verifica e file telematico: apre basModulo.Base su un file dati
+''' nuovo con l'azienda di prova; le istanze predefinite dei moduli (My.Forms) e i loro controlli.
 ''' </summary>
 Friend Module ProvaExtra
 
-    Friend ReadOnly Property Moduli As Global.Intrastat2019.My.MyProject.MyForms
-        Get
-            Return Global.Intrastat2019.My.MyProject.Forms
-        End Get
-    End Property
+    Private Const Tutti As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
 
     Friend Sub ApriBaseDiProva()
         Intrastat2019.basModulo.Base = New ADODB.Connection
         Intrastat2019.basModulo.Base.Open(NuovoFileDati())
         Intrastat2019.basModulo.CodAnaAzienda = CodiceAziendaProva
+        Intrastat2019.basModulo.InsRigoDaImportazione = False
     End Sub
+
+    Friend Function Predefinita(ByVal Nome As String) As Object
+        Dim Forms As Object = GetType(Intrastat2019.basModulo).Assembly.GetType("Intrastat2019.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Return Membro(Forms, Nome)
+    End Function
+
+    Friend Function Membro(ByVal o As Object, ByVal Nome As String) As Object
+        Return o.GetType.GetProperty(Nome, Tutti).GetValue(o)
+    End Function
 
 End Module
 

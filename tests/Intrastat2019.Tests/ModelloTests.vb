@@ -132,7 +132,8 @@ Public Class ModelloTests
         Comando("cmdElimina")
         ' Doppio clic sul rigo rimasto: come "Modifica Rigo".
         Compila = Rigo(1300)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Tutti).Invoke(Griglia(Scheda), {New DataGridViewCellEventArgs(1, 0)})
+        Dim Cella As Drawing.Rectangle = Griglia(Scheda).GetCellDisplayRectangle(1, 0, False)
+        GetType(Control).GetMethod("OnMouseDoubleClick", Tutti).Invoke(Griglia(Scheda), {New MouseEventArgs(MouseButtons.Left, 2, Cella.X + 2, Cella.Y + 2, 0)})
         Assert.Null(Compila)
         Assert.Equal({"1", "1300"}, {C("lblRighe" & Scheda).Text, C("lblTot" & Scheda).Text})
         Assert.EndsWith("(1)", C("tabModello").TabPages(Scheda).Text)

@@ -38,7 +38,7 @@ Public Class TelematicoTests
     <InlineData("A", "T", "130 77 83 99 118")>
     Public Sub ScambiCeeHaFrontespizioEQuattroSezioniAlleLoroPosizioni(ByVal Tipo As String, ByVal Periodicita As String, ByVal Lunghezze As String)
         ApriBaseDiProva()
-        Dim Testo As String = File.ReadAllText(Moduli.frmInvioTelematico.CreaFile(Dichiarazione(Tipo, Periodicita), Cartella))
+        Dim Testo As String = File.ReadAllText(Predefinita("frmInvioTelematico").CreaFile(Dichiarazione(Tipo, Periodicita), Cartella))
         Dim Righe() As String = Testo.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.EndsWith(vbCrLf, Testo)
         Assert.Equal(Lunghezze, String.Join(" ", Righe.Select(Function(r) r.Length)))
@@ -46,7 +46,7 @@ Public Class TelematicoTests
         ' Conteggi e totali delle sezioni 1-4; il totale negativo della sezione 2 finisce con una lettera.
         Assert.Equal("000010000000001000" & "00001000000000123t" & "000010000000000300" & "000010000000000050", Righe(0).Substring(58))
         Assert.Equal("EUROX123456789030000012" & "00001", Righe(2).Substring(0, 28))
-        Moduli.frmInvioTelematico.Dispose()
+        Predefinita("frmInvioTelematico").Dispose()
     End Sub
 
     <Fact>
@@ -54,37 +54,37 @@ Public Class TelematicoTests
         ApriBaseDiProva()
         Dichiarazione("C", "M", Riferimento:=41)
         Dim ID As Integer = Dichiarazione("C", "M")
-        Moduli.frmModello.lblID.Text = ID
-        Dim f As Intrastat2019.frmInvioTelematico = Moduli.frmInvioTelematico
+        Membro(Predefinita("frmModello"), "lblID").Text = ID
+        Dim f As Form = Predefinita("frmInvioTelematico")
         f.Show()
-        Assert.Equal("Mod. INTRA-1 (cessioni)", f.lblModello.Text)
-        f.txtCartella.Text = Cartella
-        f.cmdCreaFile.PerformClick()
+        Assert.Equal("Mod. INTRA-1 (cessioni)", Membro(f, "lblModello").Text)
+        Membro(f, "txtCartella").Text = Cartella
+        Membro(f, "cmdCreaFile").PerformClick()
         Dim Percorso As String = Path.Combine(Cartella, "SCAMBI.CEE")
-        Assert.Equal("File creato: " & Percorso, f.lblEsito.Text)
+        Assert.Equal("File creato: " & Percorso, Membro(f, "lblEsito").Text)
         Assert.Equal("000042", File.ReadAllLines(Percorso)(1).Substring(16, 6))
         Dim Rs As New ADODB.Recordset
         Rs.Open("SELECT NRIFERIMENTO, DataFile FROM M_INTRA_FRONTESPIZIO WHERE ID=" & ID, Intrastat2019.basModulo.Base)
         Assert.Equal(42, Rs(0).Value)
         Assert.IsType(Of Date)(Rs(1).Value)
         Rs.Close()
-        f.cmdEsci.PerformClick()
-        Assert.True(Moduli.frmGestioneModello.Visible)
-        Moduli.frmGestioneModello.Dispose()
-        Moduli.frmModello.Dispose()
+        Membro(f, "cmdEsci").PerformClick()
+        Assert.True(Predefinita("frmGestioneModello").Visible)
+        Predefinita("frmGestioneModello").Dispose()
+        Predefinita("frmModello").Dispose()
     End Sub
 
     <Fact>
     Public Sub InvioAlleDoganeHaIlRecordDiTestaETieneIlNumeroDiRiferimento()
         ApriBaseDiProva()
-        Dim Percorso As String = Moduli.frmInvioTelematico.CreaFile(Dichiarazione("A", "M", "ZENT", 7), Cartella)
+        Dim Percorso As String = Predefinita("frmInvioTelematico").CreaFile(Dichiarazione("A", "M", "ZENT", 7), Cartella)
         Dim Flusso As String = "ZENT" & Format(Today, "MMdd") & ".I01"
         Assert.Equal(Path.Combine(Cartella, Flusso), Percorso)
         Dim Righe() As String = File.ReadAllLines(Percorso)
         Assert.Equal("ZENT" & Space(12) & Flusso & Space(12) & "999999" & Space(4) & "12345678903     001 00006", Righe(0))
         Assert.Equal("000007", Righe(1).Substring(16, 6))
         Assert.True(File.Exists(Path.Combine(Cartella, "SCAMBI.CEE")))
-        Moduli.frmInvioTelematico.Dispose()
+        Predefinita("frmInvioTelematico").Dispose()
     End Sub
 
     <Fact>
@@ -94,8 +94,9 @@ Public Class TelematicoTests
         Dim f As New Intrastat2019.frmAbout
         f.Show(Proprietario)
         Assert.Same(Proprietario, f.Owner)
-        Assert.Equal("Versione " & Global.Intrastat2019.My.MyProject.Application.Info.Version.ToString, f.lblVersione.Text)
-        f.cmdOK.PerformClick()
+        Dim Programma As Object = GetType(Intrastat2019.basModulo).Assembly.GetType("Intrastat2019.My.MyProject").GetProperty("Application", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Assert.Equal("Versione " & Programma.Info.Version.ToString, Membro(f, "lblVersione").Text)
+        Membro(f, "cmdOK").PerformClick()
         Assert.True(f.IsDisposed)
         Proprietario.Close()
     End Sub

@@ -7,65 +7,66 @@ Public Class VerificaTests
 
     ' Sezione bis dell'INTRA-1 con un codice valido e registrato, uno formalmente errato e uno
     ' valido ma non registrato; il controllo parte dal modulo mostrato, come da frmModello.
-    Private Function Controlla(ByVal RegistroLeggibile As Boolean) As Intrastat2019.frmVerificaVAT
+    Private Function Controlla(ByVal RegistroLeggibile As Boolean) As Form
         ApriBaseDiProva()
         Intrastat2019.basModulo.SalvaCliFor("DE", "12345", "ROSSI GMBH")
         If RegistroLeggibile Then File.WriteAllText(Registro, "DE129273398" & vbCrLf)
         Environment.SetEnvironmentVariable("INTRASTAT_REGISTRO_IVA", Registro)
-        Dim m As Intrastat2019.frmModello = Moduli.frmModello
+        Dim m As Object = Predefinita("frmModello")
         m.CostruisciModello("C")
         For Each Codice As String() In {New String() {"DE", "129273398"}, New String() {"DE", "12345"}, New String() {"FR", "40303265045"}}
-            m.AggiungiRiga(m.rptcListaBis, False, Codice(0), Codice(1), "100", "1", "84713000", "1", "0", "100", "E", "3", "DE", "MI", "Nessun controllo")
+            m.AggiungiRiga(Membro(m, "rptcListaBis"), False, Codice(0), Codice(1), "100", "1", "84713000", "1", "0", "100", "E", "3", "DE", "MI", "Nessun controllo")
         Next
-        Dim f As Intrastat2019.frmVerificaVAT = Moduli.frmVerificaVAT
+        Dim f As Object = Predefinita("frmVerificaVAT")
         f.ControlloVAT("1", m.Text, "Mensile", "1", "AZIENDA DI PROVA SRL", "C")
         f.Show()
         Dim Fine As Date = Now.AddSeconds(1)
         Do While Now < Fine
             Application.DoEvents()
         Loop
-        f.cmdRicontrolla.PerformClick()
+        Membro(f, "cmdRicontrolla").PerformClick()
         Return f
     End Function
 
     ' Le righe della lista degli errati: stato, codice, denominazione, motivo.
-    Private Function Errati(ByVal f As Intrastat2019.frmVerificaVAT) As String()
+    Private Function Errati(ByVal f As Form) As String()
         Dim Righe As New List(Of String)
-        For i As Integer = 0 To f.rptcListaCodiciIVAErrati.RowCount - 1
-            f.rptcListaCodiciIVAErrati.Row = i
-            Dim r As Janus.Windows.GridEX.GridEXRow = f.rptcListaCodiciIVAErrati.GetRow()
+        Dim g As Janus.Windows.GridEX.GridEX = Membro(f, "rptcListaCodiciIVAErrati")
+        For i As Integer = 0 To g.RowCount - 1
+            g.Row = i
+            Dim r As Janus.Windows.GridEX.GridEXRow = g.GetRow()
             Righe.Add(r.Cells(1).Value & " " & r.Cells(2).Value & " " & r.Cells(3).Value & " " & r.Cells(4).Value)
         Next
         Return Righe.ToArray
     End Function
 
-    Private Sub Chiudi(ByVal f As Intrastat2019.frmVerificaVAT)
+    Private Sub Chiudi(ByVal f As Form)
         f.Close()
-        Moduli.frmModello.Dispose()
+        Predefinita("frmModello").Dispose()
         Environment.SetEnvironmentVariable("INTRASTAT_REGISTRO_IVA", Nothing)
     End Sub
 
     <Fact>
     Public Sub ElencaICodiciErratiConMotivoEDenominazioneERicontrolla()
-        Dim f As Intrastat2019.frmVerificaVAT = Controlla(True)
+        Dim f As Form = Controlla(True)
         Assert.Equal({"DE 12345 ROSSI GMBH Codice IVA formalmente errato.", "FR 40303265045  Codice IVA errato."}, Errati(f))
-        Assert.Equal("Codici iva controllati: 3 Errati: 2 Corretti: 1", Moduli.frmModello.lblControlloPIVA1.Text)
-        Assert.Equal(Drawing.Color.Red, Moduli.frmModello.lblControlloPIVA1.BackColor)
+        Assert.Equal("Codici iva controllati: 3 Errati: 2 Corretti: 1", Membro(Predefinita("frmModello"), "lblControlloPIVA1").Text)
+        Assert.Equal(Drawing.Color.Red, Membro(Predefinita("frmModello"), "lblControlloPIVA1").BackColor)
 
         File.AppendAllText(Registro, "FR40303265045" & vbCrLf)
-        f.cmdRicontrolla.PerformClick()
+        Membro(f, "cmdRicontrolla").PerformClick()
         Assert.Equal({"DE 12345 ROSSI GMBH Codice IVA formalmente errato."}, Errati(f))
-        Assert.Equal("Codici iva controllati: 3 Errati: 1 Corretti: 2", Moduli.frmModello.lblControlloPIVA1.Text)
+        Assert.Equal("Codici iva controllati: 3 Errati: 1 Corretti: 2", Membro(Predefinita("frmModello"), "lblControlloPIVA1").Text)
 
-        f.cmdStampa.PerformClick()
-        Dim Anteprima As Form = Application.OpenForms.Cast(Of Form).Single(Function(x) TypeOf x Is Intrastat2019.frmPrintPreview)
+        Membro(f, "cmdStampa").PerformClick()
+        Dim Anteprima As Form = Application.OpenForms.Cast(Of Form).Single(Function(x) x.Name = "frmPrintPreview")
         Anteprima.Close()
         Chiudi(f)
     End Sub
 
     <Fact>
     Public Sub ServizioNonDisponibileElencaLeRigheSuccessive()
-        Dim f As Intrastat2019.frmVerificaVAT = Controlla(False)
+        Dim f As Form = Controlla(False)
         Assert.Equal({"DE 129273398  Servizio non disponibile, riprovare più tardi", "DE 12345 ROSSI GMBH Codice IVA formalmente errato.",
                       "FR 40303265045  Servizio non disponibile, riprovare più tardi"}, Errati(f))
         Chiudi(f)
