@@ -12,6 +12,7 @@ Public Class ImportaTests
     Private Function Apri() As Form
         ApriBaseDiProva()
         Predefinita("frmModello").CostruisciModello("C")
+        Predefinita("frmModello").RichiamaModelloEsistente(0, "C")
         Apri = Predefinita("frmImportaCSV")
         Apri.Show()
     End Function

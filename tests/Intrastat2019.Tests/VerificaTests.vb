@@ -14,6 +14,7 @@ Public Class VerificaTests
         Environment.SetEnvironmentVariable("INTRASTAT_REGISTRO_IVA", Registro)
         Dim m As Object = Predefinita("frmModello")
         m.CostruisciModello("C")
+        m.RichiamaModelloEsistente(0, "C")
         For Each Codice As String() In {New String() {"DE", "129273398"}, New String() {"DE", "12345"}, New String() {"FR", "40303265045"}}
             m.AggiungiRiga(Membro(m, "rptcListaBis"), False, Codice(0), Codice(1), "100", "1", "84713000", "1", "0", "100", "E", "3", "DE", "MI", "Nessun controllo")
         Next
