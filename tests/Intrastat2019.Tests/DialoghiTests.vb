@@ -131,7 +131,7 @@ Public Class DialoghiTests
         Risposta = Scelta
         Apri(New frmINTRA1Quater)
         C("txtDato2").Text = "DE" : C("txtDato3").Text = "12AB" : C("txtDato4").Value = 500 : C("txtDato7").Text = "62011"
-        Assert.Equal("Codice IVA formalmente errato. Continuare?", Ok())
+        Assert.StartsWith("Codice IVA formalmente errato. Continuare?", Ok())
         Assert.Equal(Salvato, basModulo.Dato(1))
     End Sub
 

@@ -45,8 +45,9 @@ Public Class ImportaTests
 
     <Fact>
     Public Sub UnFileConColonneInPiuOInMenoERifiutato()
-        Dim r As RispostaDialoghi = Importa("1;DE;123456789;1000;1;84713000;12;0;1000;E;3;DE" & vbCrLf, False)
-        Assert.Contains("Nel file sono presenti 12 colonne invece che le 13 richieste. File non conforme.", r.Messaggi)
+        ' Un elenco INTRA-1 quinquies (14 colonne) importato come bis (13).
+        Dim r As RispostaDialoghi = Importa("1;12345;19;123456;1;DE;123456789;1000;F1;01/02/19;62011;I;B;DE" & vbCrLf, False)
+        Assert.Contains("Nel file sono presenti 14 colonne invece che le 13 richieste. File non conforme.", r.Messaggi)
         Assert.Equal(0, Membro(Predefinita("frmModello"), "rptcListaBis").RowCount)
         Predefinita("frmModello").Dispose()
     End Sub
@@ -123,7 +124,7 @@ Friend Class RispostaDialoghi
 
     Private Sub Orologio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Orologio.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Not f.Modal OrElse f.AcceptButton Is Nothing Then Continue For
+            If f.InvokeRequired OrElse Not f.Modal OrElse f.AcceptButton Is Nothing Then Continue For
             Dim Testo As FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If Testo IsNot Nothing Then Messaggi.Add(Testo.GetValue(f))
             Dim Nome As ComboBox = f.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)

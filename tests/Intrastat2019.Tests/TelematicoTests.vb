@@ -115,7 +115,7 @@ Public Class TelematicoTests
                 File.Delete(Sito)
                 Assert.False(Intrastat2019.basModulo.ControlloAggiornamentoSito(True))
                 Assert.False(Intrastat2019.basModulo.ControlloAggiornamentoSito(False))
-                Assert.Equal("X", String.Join("|", r.Messaggi))
+                Assert.Equal(2, r.Messaggi.Count)
                 Assert.Contains("9999.0", r.Messaggi(0))
                 Assert.StartsWith("Impossibile", r.Messaggi(1))
             End Using

@@ -4,6 +4,7 @@ Imports System.Windows.Forms
 Public Class VerificaTests
 
     Private ReadOnly Registro As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".txt")
+    Private ReadOnly Risposta As New RispostaDialoghi
 
     ' Sezione bis dell'INTRA-1 con un codice valido e registrato, uno formalmente errato e uno
     ' valido ma non registrato; il controllo parte dal modulo mostrato, come da frmModello.
@@ -45,6 +46,8 @@ Public Class VerificaTests
         f.Close()
         Predefinita("frmModello").Dispose()
         Environment.SetEnvironmentVariable("INTRASTAT_REGISTRO_IVA", Nothing)
+        Assert.Empty(Risposta.Messaggi)
+        Risposta.Dispose()
     End Sub
 
     <Fact>
