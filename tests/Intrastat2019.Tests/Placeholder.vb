@@ -1,5 +1,0 @@
-Public Class PlaceholderTest
-    <Fact> Public Sub Vuoto()
-        Assert.True(True)
-    End Sub
-End Class
