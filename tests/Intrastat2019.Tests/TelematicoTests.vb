@@ -120,7 +120,7 @@ Public Class TelematicoTests
                 Assert.StartsWith("Impossibile", r.Messaggi(1))
             End Using
         Finally
-            SaveSetting("Intrastat2019", "Costanti", "SitoAggiornamenti", Prima)
+            If Prima = "" Then DeleteSetting("Intrastat2019", "Costanti", "SitoAggiornamenti") Else SaveSetting("Intrastat2019", "Costanti", "SitoAggiornamenti", Prima)
         End Try
     End Sub
 
