@@ -72,7 +72,7 @@ Partial Class frmINTRA1Bis
         Me.cmbTipoCompilazione.Items.AddRange(New Object() {"Nessun controllo", "Trimestrale", "Mensile per opzione", "Mensile minore 20 milioni di euro", "Mensile maggiore 20 milioni di euro", "Mensile solo dati statistici minore 20 milioni di euro", "Mensile solo dati statistici maggiore 20 milioni di euro"})
         Me.cmbTipoCompilazione.Location = New System.Drawing.Point(6, 13)
         Me.cmbTipoCompilazione.Name = "cmbTipoCompilazione"
-        Me.cmbTipoCompilazione.Size = New System.Drawing.Size(478, 21)
+        Me.cmbTipoCompilazione.Size = New System.Drawing.Size(488, 21)
         Me.cmbTipoCompilazione.TabIndex = 0
         '
         'UiGroupBox1
@@ -80,7 +80,7 @@ Partial Class frmINTRA1Bis
         Me.UiGroupBox1.Controls.Add(Me.cmbTipoCompilazione)
         Me.UiGroupBox1.Location = New System.Drawing.Point(15, 5)
         Me.UiGroupBox1.Name = "UiGroupBox1"
-        Me.UiGroupBox1.Size = New System.Drawing.Size(490, 41)
+        Me.UiGroupBox1.Size = New System.Drawing.Size(500, 41)
         Me.UiGroupBox1.TabIndex = 0
         Me.UiGroupBox1.Text = "Tipo compilazione modello"
         Me.UiGroupBox1.VisualStyle = Janus.Windows.UI.Dock.PanelVisualStyle.Office2007
@@ -96,7 +96,7 @@ Partial Class frmINTRA1Bis
         'txtDato2
         '
         Me.txtDato2.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato2.Location = New System.Drawing.Point(220, 52)
+        Me.txtDato2.Location = New System.Drawing.Point(232, 52)
         Me.txtDato2.MaxLength = 2
         Me.txtDato2.Name = "txtDato2"
         Me.txtDato2.Size = New System.Drawing.Size(33, 20)
@@ -107,7 +107,7 @@ Partial Class frmINTRA1Bis
         '
         Me.cmdHelp2.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp2.Image = CType(resources.GetObject("cmdHelp2.Image"), System.Drawing.Image)
-        Me.cmdHelp2.Location = New System.Drawing.Point(259, 52)
+        Me.cmdHelp2.Location = New System.Drawing.Point(271, 52)
         Me.cmdHelp2.Name = "cmdHelp2"
         Me.cmdHelp2.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp2.TabIndex = 3
@@ -124,7 +124,7 @@ Partial Class frmINTRA1Bis
         'txtDato3
         '
         Me.txtDato3.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato3.Location = New System.Drawing.Point(220, 78)
+        Me.txtDato3.Location = New System.Drawing.Point(232, 78)
         Me.txtDato3.MaxLength = 12
         Me.txtDato3.Name = "txtDato3"
         Me.txtDato3.Size = New System.Drawing.Size(92, 20)
@@ -135,7 +135,7 @@ Partial Class frmINTRA1Bis
         '
         Me.cmdHelp3.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp3.Image = CType(resources.GetObject("cmdHelp3.Image"), System.Drawing.Image)
-        Me.cmdHelp3.Location = New System.Drawing.Point(318, 78)
+        Me.cmdHelp3.Location = New System.Drawing.Point(330, 78)
         Me.cmdHelp3.Name = "cmdHelp3"
         Me.cmdHelp3.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp3.TabIndex = 6
@@ -144,7 +144,7 @@ Partial Class frmINTRA1Bis
         'cmdControlloVAT
         '
         Me.cmdControlloVAT.Image = CType(resources.GetObject("cmdControlloVAT.Image"), System.Drawing.Image)
-        Me.cmdControlloVAT.Location = New System.Drawing.Point(368, 78)
+        Me.cmdControlloVAT.Location = New System.Drawing.Point(378, 78)
         Me.cmdControlloVAT.Name = "cmdControlloVAT"
         Me.cmdControlloVAT.Size = New System.Drawing.Size(135, 20)
         Me.cmdControlloVAT.TabIndex = 7
@@ -162,7 +162,7 @@ Partial Class frmINTRA1Bis
         'txtDenominazione
         '
         Me.txtDenominazione.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDenominazione.Location = New System.Drawing.Point(220, 104)
+        Me.txtDenominazione.Location = New System.Drawing.Point(232, 104)
         Me.txtDenominazione.MaxLength = 50
         Me.txtDenominazione.Name = "txtDenominazione"
         Me.txtDenominazione.Size = New System.Drawing.Size(275, 20)
@@ -179,7 +179,7 @@ Partial Class frmINTRA1Bis
         'txtDato4
         '
         Me.txtDato4.DecimalDigits = 0
-        Me.txtDato4.Location = New System.Drawing.Point(220, 130)
+        Me.txtDato4.Location = New System.Drawing.Point(232, 130)
         Me.txtDato4.MaxLength = 13
         Me.txtDato4.Name = "txtDato4"
         Me.txtDato4.Size = New System.Drawing.Size(98, 20)
@@ -199,7 +199,7 @@ Partial Class frmINTRA1Bis
         'txtDato5
         '
         Me.txtDato5.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato5.Location = New System.Drawing.Point(220, 156)
+        Me.txtDato5.Location = New System.Drawing.Point(232, 156)
         Me.txtDato5.MaxLength = 1
         Me.txtDato5.Name = "txtDato5"
         Me.txtDato5.Size = New System.Drawing.Size(33, 20)
@@ -210,7 +210,7 @@ Partial Class frmINTRA1Bis
         '
         Me.cmdHelp5.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp5.Image = CType(resources.GetObject("cmdHelp5.Image"), System.Drawing.Image)
-        Me.cmdHelp5.Location = New System.Drawing.Point(259, 156)
+        Me.cmdHelp5.Location = New System.Drawing.Point(271, 156)
         Me.cmdHelp5.Name = "cmdHelp5"
         Me.cmdHelp5.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp5.TabIndex = 14
@@ -227,7 +227,7 @@ Partial Class frmINTRA1Bis
         'txtDato6
         '
         Me.txtDato6.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato6.Location = New System.Drawing.Point(220, 182)
+        Me.txtDato6.Location = New System.Drawing.Point(232, 182)
         Me.txtDato6.MaxLength = 8
         Me.txtDato6.Name = "txtDato6"
         Me.txtDato6.Size = New System.Drawing.Size(70, 20)
@@ -238,7 +238,7 @@ Partial Class frmINTRA1Bis
         '
         Me.cmdHelp6.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp6.Image = CType(resources.GetObject("cmdHelp6.Image"), System.Drawing.Image)
-        Me.cmdHelp6.Location = New System.Drawing.Point(296, 182)
+        Me.cmdHelp6.Location = New System.Drawing.Point(308, 182)
         Me.cmdHelp6.Name = "cmdHelp6"
         Me.cmdHelp6.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp6.TabIndex = 17
@@ -255,7 +255,7 @@ Partial Class frmINTRA1Bis
         'txtDato7
         '
         Me.txtDato7.DecimalDigits = 0
-        Me.txtDato7.Location = New System.Drawing.Point(220, 208)
+        Me.txtDato7.Location = New System.Drawing.Point(232, 208)
         Me.txtDato7.MaxLength = 10
         Me.txtDato7.Name = "txtDato7"
         Me.txtDato7.Size = New System.Drawing.Size(81, 20)
@@ -275,7 +275,7 @@ Partial Class frmINTRA1Bis
         'txtDato8
         '
         Me.txtDato8.DecimalDigits = 0
-        Me.txtDato8.Location = New System.Drawing.Point(220, 234)
+        Me.txtDato8.Location = New System.Drawing.Point(232, 234)
         Me.txtDato8.MaxLength = 10
         Me.txtDato8.Name = "txtDato8"
         Me.txtDato8.Size = New System.Drawing.Size(81, 20)
@@ -295,7 +295,7 @@ Partial Class frmINTRA1Bis
         'txtDato9
         '
         Me.txtDato9.DecimalDigits = 0
-        Me.txtDato9.Location = New System.Drawing.Point(220, 260)
+        Me.txtDato9.Location = New System.Drawing.Point(232, 260)
         Me.txtDato9.MaxLength = 10
         Me.txtDato9.Name = "txtDato9"
         Me.txtDato9.Size = New System.Drawing.Size(81, 20)
@@ -315,7 +315,7 @@ Partial Class frmINTRA1Bis
         'txtDato10
         '
         Me.txtDato10.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato10.Location = New System.Drawing.Point(220, 286)
+        Me.txtDato10.Location = New System.Drawing.Point(232, 286)
         Me.txtDato10.MaxLength = 1
         Me.txtDato10.Name = "txtDato10"
         Me.txtDato10.Size = New System.Drawing.Size(33, 20)
@@ -326,7 +326,7 @@ Partial Class frmINTRA1Bis
         '
         Me.cmdHelp10.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp10.Image = CType(resources.GetObject("cmdHelp10.Image"), System.Drawing.Image)
-        Me.cmdHelp10.Location = New System.Drawing.Point(259, 286)
+        Me.cmdHelp10.Location = New System.Drawing.Point(271, 286)
         Me.cmdHelp10.Name = "cmdHelp10"
         Me.cmdHelp10.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp10.TabIndex = 26
@@ -343,7 +343,7 @@ Partial Class frmINTRA1Bis
         'txtDato11
         '
         Me.txtDato11.DecimalDigits = 0
-        Me.txtDato11.Location = New System.Drawing.Point(220, 312)
+        Me.txtDato11.Location = New System.Drawing.Point(232, 312)
         Me.txtDato11.MaxLength = 1
         Me.txtDato11.Name = "txtDato11"
         Me.txtDato11.Size = New System.Drawing.Size(33, 20)
@@ -356,7 +356,7 @@ Partial Class frmINTRA1Bis
         '
         Me.cmdHelp11.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp11.Image = CType(resources.GetObject("cmdHelp11.Image"), System.Drawing.Image)
-        Me.cmdHelp11.Location = New System.Drawing.Point(259, 312)
+        Me.cmdHelp11.Location = New System.Drawing.Point(271, 312)
         Me.cmdHelp11.Name = "cmdHelp11"
         Me.cmdHelp11.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp11.TabIndex = 29
@@ -373,7 +373,7 @@ Partial Class frmINTRA1Bis
         'txtDato12
         '
         Me.txtDato12.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato12.Location = New System.Drawing.Point(220, 338)
+        Me.txtDato12.Location = New System.Drawing.Point(232, 338)
         Me.txtDato12.MaxLength = 2
         Me.txtDato12.Name = "txtDato12"
         Me.txtDato12.Size = New System.Drawing.Size(33, 20)
@@ -384,7 +384,7 @@ Partial Class frmINTRA1Bis
         '
         Me.cmdHelp12.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp12.Image = CType(resources.GetObject("cmdHelp12.Image"), System.Drawing.Image)
-        Me.cmdHelp12.Location = New System.Drawing.Point(259, 338)
+        Me.cmdHelp12.Location = New System.Drawing.Point(271, 338)
         Me.cmdHelp12.Name = "cmdHelp12"
         Me.cmdHelp12.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp12.TabIndex = 32
@@ -401,7 +401,7 @@ Partial Class frmINTRA1Bis
         'txtDato13
         '
         Me.txtDato13.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato13.Location = New System.Drawing.Point(220, 364)
+        Me.txtDato13.Location = New System.Drawing.Point(232, 364)
         Me.txtDato13.MaxLength = 2
         Me.txtDato13.Name = "txtDato13"
         Me.txtDato13.Size = New System.Drawing.Size(33, 20)
@@ -412,7 +412,7 @@ Partial Class frmINTRA1Bis
         '
         Me.cmdHelp13.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp13.Image = CType(resources.GetObject("cmdHelp13.Image"), System.Drawing.Image)
-        Me.cmdHelp13.Location = New System.Drawing.Point(259, 364)
+        Me.cmdHelp13.Location = New System.Drawing.Point(271, 364)
         Me.cmdHelp13.Name = "cmdHelp13"
         Me.cmdHelp13.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp13.TabIndex = 35
@@ -441,7 +441,7 @@ Partial Class frmINTRA1Bis
         Me.AcceptButton = Me.cmdOK
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(520, 433)
+        Me.ClientSize = New System.Drawing.Size(530, 448)
         Me.ControlBox = False
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdOK)

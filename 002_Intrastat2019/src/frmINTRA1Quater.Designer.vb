@@ -63,7 +63,7 @@ Partial Class frmINTRA1Quater
         'txtDato2
         '
         Me.txtDato2.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato2.Location = New System.Drawing.Point(220, 12)
+        Me.txtDato2.Location = New System.Drawing.Point(232, 12)
         Me.txtDato2.MaxLength = 2
         Me.txtDato2.Name = "txtDato2"
         Me.txtDato2.Size = New System.Drawing.Size(33, 20)
@@ -74,7 +74,7 @@ Partial Class frmINTRA1Quater
         '
         Me.cmdHelp2.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp2.Image = CType(resources.GetObject("cmdHelp2.Image"), System.Drawing.Image)
-        Me.cmdHelp2.Location = New System.Drawing.Point(259, 12)
+        Me.cmdHelp2.Location = New System.Drawing.Point(271, 12)
         Me.cmdHelp2.Name = "cmdHelp2"
         Me.cmdHelp2.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp2.TabIndex = 2
@@ -91,7 +91,7 @@ Partial Class frmINTRA1Quater
         'txtDato3
         '
         Me.txtDato3.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato3.Location = New System.Drawing.Point(220, 38)
+        Me.txtDato3.Location = New System.Drawing.Point(232, 38)
         Me.txtDato3.MaxLength = 12
         Me.txtDato3.Name = "txtDato3"
         Me.txtDato3.Size = New System.Drawing.Size(92, 20)
@@ -102,7 +102,7 @@ Partial Class frmINTRA1Quater
         '
         Me.cmdHelp3.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp3.Image = CType(resources.GetObject("cmdHelp3.Image"), System.Drawing.Image)
-        Me.cmdHelp3.Location = New System.Drawing.Point(318, 38)
+        Me.cmdHelp3.Location = New System.Drawing.Point(330, 38)
         Me.cmdHelp3.Name = "cmdHelp3"
         Me.cmdHelp3.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp3.TabIndex = 5
@@ -111,7 +111,7 @@ Partial Class frmINTRA1Quater
         'cmdControlloVAT
         '
         Me.cmdControlloVAT.Image = CType(resources.GetObject("cmdControlloVAT.Image"), System.Drawing.Image)
-        Me.cmdControlloVAT.Location = New System.Drawing.Point(368, 38)
+        Me.cmdControlloVAT.Location = New System.Drawing.Point(378, 38)
         Me.cmdControlloVAT.Name = "cmdControlloVAT"
         Me.cmdControlloVAT.Size = New System.Drawing.Size(135, 20)
         Me.cmdControlloVAT.TabIndex = 6
@@ -129,7 +129,7 @@ Partial Class frmINTRA1Quater
         'txtDenominazione
         '
         Me.txtDenominazione.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDenominazione.Location = New System.Drawing.Point(220, 64)
+        Me.txtDenominazione.Location = New System.Drawing.Point(232, 64)
         Me.txtDenominazione.MaxLength = 50
         Me.txtDenominazione.Name = "txtDenominazione"
         Me.txtDenominazione.Size = New System.Drawing.Size(275, 20)
@@ -146,7 +146,7 @@ Partial Class frmINTRA1Quater
         'txtDato4
         '
         Me.txtDato4.DecimalDigits = 0
-        Me.txtDato4.Location = New System.Drawing.Point(220, 90)
+        Me.txtDato4.Location = New System.Drawing.Point(232, 90)
         Me.txtDato4.MaxLength = 13
         Me.txtDato4.Name = "txtDato4"
         Me.txtDato4.Size = New System.Drawing.Size(98, 20)
@@ -166,7 +166,7 @@ Partial Class frmINTRA1Quater
         'txtDato5
         '
         Me.txtDato5.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato5.Location = New System.Drawing.Point(220, 116)
+        Me.txtDato5.Location = New System.Drawing.Point(232, 116)
         Me.txtDato5.MaxLength = 15
         Me.txtDato5.Name = "txtDato5"
         Me.txtDato5.Size = New System.Drawing.Size(92, 20)
@@ -186,7 +186,7 @@ Partial Class frmINTRA1Quater
         Me.dtpDato6.CustomFormat = "dd/MM/yy"
         Me.dtpDato6.DateFormat = Janus.Windows.CalendarCombo.DateFormat.Custom
         Me.dtpDato6.DropDownCalendar.VisualStyle = Janus.Windows.CalendarCombo.VisualStyle.Office2007
-        Me.dtpDato6.Location = New System.Drawing.Point(220, 142)
+        Me.dtpDato6.Location = New System.Drawing.Point(232, 142)
         Me.dtpDato6.Name = "dtpDato6"
         Me.dtpDato6.Size = New System.Drawing.Size(92, 20)
         Me.dtpDato6.TabIndex = 14
@@ -203,7 +203,7 @@ Partial Class frmINTRA1Quater
         'txtDato7
         '
         Me.txtDato7.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato7.Location = New System.Drawing.Point(220, 168)
+        Me.txtDato7.Location = New System.Drawing.Point(232, 168)
         Me.txtDato7.MaxLength = 5
         Me.txtDato7.Name = "txtDato7"
         Me.txtDato7.Size = New System.Drawing.Size(69, 20)
@@ -214,7 +214,7 @@ Partial Class frmINTRA1Quater
         '
         Me.cmdHelp7.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp7.Image = CType(resources.GetObject("cmdHelp7.Image"), System.Drawing.Image)
-        Me.cmdHelp7.Location = New System.Drawing.Point(295, 168)
+        Me.cmdHelp7.Location = New System.Drawing.Point(307, 168)
         Me.cmdHelp7.Name = "cmdHelp7"
         Me.cmdHelp7.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp7.TabIndex = 17
@@ -232,7 +232,7 @@ Partial Class frmINTRA1Quater
         '
         Me.cmbDato8.FormattingEnabled = True
         Me.cmbDato8.Items.AddRange(New Object() {"I - Istantanea", "R - A più riprese"})
-        Me.cmbDato8.Location = New System.Drawing.Point(220, 194)
+        Me.cmbDato8.Location = New System.Drawing.Point(232, 194)
         Me.cmbDato8.Name = "cmbDato8"
         Me.cmbDato8.Size = New System.Drawing.Size(118, 21)
         Me.cmbDato8.TabIndex = 19
@@ -249,7 +249,7 @@ Partial Class frmINTRA1Quater
         '
         Me.cmbDato9.FormattingEnabled = True
         Me.cmbDato9.Items.AddRange(New Object() {"A - Accredito", "B - Bonifico", "X - Altro"})
-        Me.cmbDato9.Location = New System.Drawing.Point(220, 220)
+        Me.cmbDato9.Location = New System.Drawing.Point(232, 220)
         Me.cmbDato9.Name = "cmbDato9"
         Me.cmbDato9.Size = New System.Drawing.Size(118, 21)
         Me.cmbDato9.TabIndex = 21
@@ -265,7 +265,7 @@ Partial Class frmINTRA1Quater
         'txtDato10
         '
         Me.txtDato10.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato10.Location = New System.Drawing.Point(220, 246)
+        Me.txtDato10.Location = New System.Drawing.Point(232, 246)
         Me.txtDato10.MaxLength = 2
         Me.txtDato10.Name = "txtDato10"
         Me.txtDato10.Size = New System.Drawing.Size(43, 20)
@@ -276,7 +276,7 @@ Partial Class frmINTRA1Quater
         '
         Me.cmdHelp10.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp10.Image = CType(resources.GetObject("cmdHelp10.Image"), System.Drawing.Image)
-        Me.cmdHelp10.Location = New System.Drawing.Point(269, 246)
+        Me.cmdHelp10.Location = New System.Drawing.Point(281, 246)
         Me.cmdHelp10.Name = "cmdHelp10"
         Me.cmdHelp10.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp10.TabIndex = 24
@@ -305,7 +305,7 @@ Partial Class frmINTRA1Quater
         Me.AcceptButton = Me.cmdOK
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(520, 315)
+        Me.ClientSize = New System.Drawing.Size(530, 330)
         Me.ControlBox = False
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdOK)

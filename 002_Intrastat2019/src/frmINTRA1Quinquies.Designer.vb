@@ -395,7 +395,7 @@ Partial Class frmINTRA1Quinquies
         Me.AcceptButton = Me.cmdOK
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(580, 419)
+        Me.ClientSize = New System.Drawing.Size(580, 434)
         Me.ControlBox = False
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdOK)

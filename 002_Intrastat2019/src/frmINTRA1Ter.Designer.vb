@@ -65,7 +65,7 @@ Partial Class frmINTRA1Ter
         'txtDato2
         '
         Me.txtDato2.DecimalDigits = 0
-        Me.txtDato2.Location = New System.Drawing.Point(220, 12)
+        Me.txtDato2.Location = New System.Drawing.Point(232, 12)
         Me.txtDato2.MaxLength = 2
         Me.txtDato2.Name = "txtDato2"
         Me.txtDato2.Size = New System.Drawing.Size(33, 20)
@@ -85,7 +85,7 @@ Partial Class frmINTRA1Ter
         'txtDato3
         '
         Me.txtDato3.DecimalDigits = 0
-        Me.txtDato3.Location = New System.Drawing.Point(220, 38)
+        Me.txtDato3.Location = New System.Drawing.Point(232, 38)
         Me.txtDato3.MaxLength = 1
         Me.txtDato3.Name = "txtDato3"
         Me.txtDato3.Size = New System.Drawing.Size(33, 20)
@@ -106,7 +106,7 @@ Partial Class frmINTRA1Ter
         '
         Me.cmbDato4.FormattingEnabled = True
         Me.cmbDato4.Items.AddRange(New Object() {"09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19"})
-        Me.cmbDato4.Location = New System.Drawing.Point(220, 64)
+        Me.cmbDato4.Location = New System.Drawing.Point(232, 64)
         Me.cmbDato4.Name = "cmbDato4"
         Me.cmbDato4.Size = New System.Drawing.Size(50, 21)
         Me.cmbDato4.TabIndex = 5
@@ -122,7 +122,7 @@ Partial Class frmINTRA1Ter
         'txtDato5
         '
         Me.txtDato5.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato5.Location = New System.Drawing.Point(220, 90)
+        Me.txtDato5.Location = New System.Drawing.Point(232, 90)
         Me.txtDato5.MaxLength = 2
         Me.txtDato5.Name = "txtDato5"
         Me.txtDato5.Size = New System.Drawing.Size(33, 20)
@@ -133,7 +133,7 @@ Partial Class frmINTRA1Ter
         '
         Me.cmdHelp5.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp5.Image = CType(resources.GetObject("cmdHelp5.Image"), System.Drawing.Image)
-        Me.cmdHelp5.Location = New System.Drawing.Point(259, 90)
+        Me.cmdHelp5.Location = New System.Drawing.Point(271, 90)
         Me.cmdHelp5.Name = "cmdHelp5"
         Me.cmdHelp5.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp5.TabIndex = 8
@@ -150,7 +150,7 @@ Partial Class frmINTRA1Ter
         'txtDato6
         '
         Me.txtDato6.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato6.Location = New System.Drawing.Point(220, 116)
+        Me.txtDato6.Location = New System.Drawing.Point(232, 116)
         Me.txtDato6.MaxLength = 12
         Me.txtDato6.Name = "txtDato6"
         Me.txtDato6.Size = New System.Drawing.Size(92, 20)
@@ -161,7 +161,7 @@ Partial Class frmINTRA1Ter
         '
         Me.cmdHelp6.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp6.Image = CType(resources.GetObject("cmdHelp6.Image"), System.Drawing.Image)
-        Me.cmdHelp6.Location = New System.Drawing.Point(318, 116)
+        Me.cmdHelp6.Location = New System.Drawing.Point(330, 116)
         Me.cmdHelp6.Name = "cmdHelp6"
         Me.cmdHelp6.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp6.TabIndex = 11
@@ -170,7 +170,7 @@ Partial Class frmINTRA1Ter
         'cmdControlloVAT
         '
         Me.cmdControlloVAT.Image = CType(resources.GetObject("cmdControlloVAT.Image"), System.Drawing.Image)
-        Me.cmdControlloVAT.Location = New System.Drawing.Point(368, 116)
+        Me.cmdControlloVAT.Location = New System.Drawing.Point(378, 116)
         Me.cmdControlloVAT.Name = "cmdControlloVAT"
         Me.cmdControlloVAT.Size = New System.Drawing.Size(135, 20)
         Me.cmdControlloVAT.TabIndex = 12
@@ -188,7 +188,7 @@ Partial Class frmINTRA1Ter
         'txtDenominazione
         '
         Me.txtDenominazione.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDenominazione.Location = New System.Drawing.Point(220, 142)
+        Me.txtDenominazione.Location = New System.Drawing.Point(232, 142)
         Me.txtDenominazione.MaxLength = 50
         Me.txtDenominazione.Name = "txtDenominazione"
         Me.txtDenominazione.Size = New System.Drawing.Size(275, 20)
@@ -206,7 +206,7 @@ Partial Class frmINTRA1Ter
         '
         Me.cmbDato7.FormattingEnabled = True
         Me.cmbDato7.Items.AddRange(New Object() {"+", "-"})
-        Me.cmbDato7.Location = New System.Drawing.Point(220, 168)
+        Me.cmbDato7.Location = New System.Drawing.Point(232, 168)
         Me.cmbDato7.Name = "cmbDato7"
         Me.cmbDato7.Size = New System.Drawing.Size(50, 21)
         Me.cmbDato7.TabIndex = 16
@@ -222,7 +222,7 @@ Partial Class frmINTRA1Ter
         'txtDato8
         '
         Me.txtDato8.DecimalDigits = 0
-        Me.txtDato8.Location = New System.Drawing.Point(220, 194)
+        Me.txtDato8.Location = New System.Drawing.Point(232, 194)
         Me.txtDato8.MaxLength = 13
         Me.txtDato8.Name = "txtDato8"
         Me.txtDato8.Size = New System.Drawing.Size(98, 20)
@@ -242,7 +242,7 @@ Partial Class frmINTRA1Ter
         'txtDato9
         '
         Me.txtDato9.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato9.Location = New System.Drawing.Point(220, 220)
+        Me.txtDato9.Location = New System.Drawing.Point(232, 220)
         Me.txtDato9.MaxLength = 1
         Me.txtDato9.Name = "txtDato9"
         Me.txtDato9.Size = New System.Drawing.Size(33, 20)
@@ -253,7 +253,7 @@ Partial Class frmINTRA1Ter
         '
         Me.cmdHelp9.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp9.Image = CType(resources.GetObject("cmdHelp9.Image"), System.Drawing.Image)
-        Me.cmdHelp9.Location = New System.Drawing.Point(259, 220)
+        Me.cmdHelp9.Location = New System.Drawing.Point(271, 220)
         Me.cmdHelp9.Name = "cmdHelp9"
         Me.cmdHelp9.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp9.TabIndex = 21
@@ -270,7 +270,7 @@ Partial Class frmINTRA1Ter
         'txtDato10
         '
         Me.txtDato10.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato10.Location = New System.Drawing.Point(220, 246)
+        Me.txtDato10.Location = New System.Drawing.Point(232, 246)
         Me.txtDato10.MaxLength = 8
         Me.txtDato10.Name = "txtDato10"
         Me.txtDato10.Size = New System.Drawing.Size(70, 20)
@@ -281,7 +281,7 @@ Partial Class frmINTRA1Ter
         '
         Me.cmdHelp10.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp10.Image = CType(resources.GetObject("cmdHelp10.Image"), System.Drawing.Image)
-        Me.cmdHelp10.Location = New System.Drawing.Point(296, 246)
+        Me.cmdHelp10.Location = New System.Drawing.Point(308, 246)
         Me.cmdHelp10.Name = "cmdHelp10"
         Me.cmdHelp10.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp10.TabIndex = 24
@@ -298,7 +298,7 @@ Partial Class frmINTRA1Ter
         'txtDato11
         '
         Me.txtDato11.DecimalDigits = 0
-        Me.txtDato11.Location = New System.Drawing.Point(220, 272)
+        Me.txtDato11.Location = New System.Drawing.Point(232, 272)
         Me.txtDato11.MaxLength = 13
         Me.txtDato11.Name = "txtDato11"
         Me.txtDato11.Size = New System.Drawing.Size(98, 20)
@@ -330,7 +330,7 @@ Partial Class frmINTRA1Ter
         Me.AcceptButton = Me.cmdOK
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(520, 341)
+        Me.ClientSize = New System.Drawing.Size(530, 356)
         Me.ControlBox = False
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdOK)

@@ -67,7 +67,7 @@ Partial Class frmINTRA2Ter
         'txtDato2
         '
         Me.txtDato2.DecimalDigits = 0
-        Me.txtDato2.Location = New System.Drawing.Point(220, 12)
+        Me.txtDato2.Location = New System.Drawing.Point(232, 12)
         Me.txtDato2.MaxLength = 2
         Me.txtDato2.Name = "txtDato2"
         Me.txtDato2.Size = New System.Drawing.Size(33, 20)
@@ -87,7 +87,7 @@ Partial Class frmINTRA2Ter
         'txtDato3
         '
         Me.txtDato3.DecimalDigits = 0
-        Me.txtDato3.Location = New System.Drawing.Point(220, 38)
+        Me.txtDato3.Location = New System.Drawing.Point(232, 38)
         Me.txtDato3.MaxLength = 1
         Me.txtDato3.Name = "txtDato3"
         Me.txtDato3.Size = New System.Drawing.Size(33, 20)
@@ -108,7 +108,7 @@ Partial Class frmINTRA2Ter
         '
         Me.cmbDato4.FormattingEnabled = True
         Me.cmbDato4.Items.AddRange(New Object() {"09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19"})
-        Me.cmbDato4.Location = New System.Drawing.Point(220, 64)
+        Me.cmbDato4.Location = New System.Drawing.Point(232, 64)
         Me.cmbDato4.Name = "cmbDato4"
         Me.cmbDato4.Size = New System.Drawing.Size(50, 21)
         Me.cmbDato4.TabIndex = 5
@@ -124,7 +124,7 @@ Partial Class frmINTRA2Ter
         'txtDato5
         '
         Me.txtDato5.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato5.Location = New System.Drawing.Point(220, 90)
+        Me.txtDato5.Location = New System.Drawing.Point(232, 90)
         Me.txtDato5.MaxLength = 2
         Me.txtDato5.Name = "txtDato5"
         Me.txtDato5.Size = New System.Drawing.Size(33, 20)
@@ -135,7 +135,7 @@ Partial Class frmINTRA2Ter
         '
         Me.cmdHelp5.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp5.Image = CType(resources.GetObject("cmdHelp5.Image"), System.Drawing.Image)
-        Me.cmdHelp5.Location = New System.Drawing.Point(259, 90)
+        Me.cmdHelp5.Location = New System.Drawing.Point(271, 90)
         Me.cmdHelp5.Name = "cmdHelp5"
         Me.cmdHelp5.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp5.TabIndex = 8
@@ -152,7 +152,7 @@ Partial Class frmINTRA2Ter
         'txtDato6
         '
         Me.txtDato6.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato6.Location = New System.Drawing.Point(220, 116)
+        Me.txtDato6.Location = New System.Drawing.Point(232, 116)
         Me.txtDato6.MaxLength = 12
         Me.txtDato6.Name = "txtDato6"
         Me.txtDato6.Size = New System.Drawing.Size(92, 20)
@@ -163,7 +163,7 @@ Partial Class frmINTRA2Ter
         '
         Me.cmdHelp6.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp6.Image = CType(resources.GetObject("cmdHelp6.Image"), System.Drawing.Image)
-        Me.cmdHelp6.Location = New System.Drawing.Point(318, 116)
+        Me.cmdHelp6.Location = New System.Drawing.Point(330, 116)
         Me.cmdHelp6.Name = "cmdHelp6"
         Me.cmdHelp6.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp6.TabIndex = 11
@@ -172,7 +172,7 @@ Partial Class frmINTRA2Ter
         'cmdControlloVAT
         '
         Me.cmdControlloVAT.Image = CType(resources.GetObject("cmdControlloVAT.Image"), System.Drawing.Image)
-        Me.cmdControlloVAT.Location = New System.Drawing.Point(368, 116)
+        Me.cmdControlloVAT.Location = New System.Drawing.Point(378, 116)
         Me.cmdControlloVAT.Name = "cmdControlloVAT"
         Me.cmdControlloVAT.Size = New System.Drawing.Size(135, 20)
         Me.cmdControlloVAT.TabIndex = 12
@@ -190,7 +190,7 @@ Partial Class frmINTRA2Ter
         'txtDenominazione
         '
         Me.txtDenominazione.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDenominazione.Location = New System.Drawing.Point(220, 142)
+        Me.txtDenominazione.Location = New System.Drawing.Point(232, 142)
         Me.txtDenominazione.MaxLength = 50
         Me.txtDenominazione.Name = "txtDenominazione"
         Me.txtDenominazione.Size = New System.Drawing.Size(275, 20)
@@ -208,7 +208,7 @@ Partial Class frmINTRA2Ter
         '
         Me.cmbDato7.FormattingEnabled = True
         Me.cmbDato7.Items.AddRange(New Object() {"+", "-"})
-        Me.cmbDato7.Location = New System.Drawing.Point(220, 168)
+        Me.cmbDato7.Location = New System.Drawing.Point(232, 168)
         Me.cmbDato7.Name = "cmbDato7"
         Me.cmbDato7.Size = New System.Drawing.Size(50, 21)
         Me.cmbDato7.TabIndex = 16
@@ -224,7 +224,7 @@ Partial Class frmINTRA2Ter
         'txtDato8
         '
         Me.txtDato8.DecimalDigits = 0
-        Me.txtDato8.Location = New System.Drawing.Point(220, 194)
+        Me.txtDato8.Location = New System.Drawing.Point(232, 194)
         Me.txtDato8.MaxLength = 13
         Me.txtDato8.Name = "txtDato8"
         Me.txtDato8.Size = New System.Drawing.Size(98, 20)
@@ -244,7 +244,7 @@ Partial Class frmINTRA2Ter
         'txtDato9
         '
         Me.txtDato9.DecimalDigits = 0
-        Me.txtDato9.Location = New System.Drawing.Point(220, 220)
+        Me.txtDato9.Location = New System.Drawing.Point(232, 220)
         Me.txtDato9.MaxLength = 13
         Me.txtDato9.Name = "txtDato9"
         Me.txtDato9.Size = New System.Drawing.Size(98, 20)
@@ -264,7 +264,7 @@ Partial Class frmINTRA2Ter
         'txtDato10
         '
         Me.txtDato10.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato10.Location = New System.Drawing.Point(220, 246)
+        Me.txtDato10.Location = New System.Drawing.Point(232, 246)
         Me.txtDato10.MaxLength = 1
         Me.txtDato10.Name = "txtDato10"
         Me.txtDato10.Size = New System.Drawing.Size(33, 20)
@@ -275,7 +275,7 @@ Partial Class frmINTRA2Ter
         '
         Me.cmdHelp10.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp10.Image = CType(resources.GetObject("cmdHelp10.Image"), System.Drawing.Image)
-        Me.cmdHelp10.Location = New System.Drawing.Point(259, 246)
+        Me.cmdHelp10.Location = New System.Drawing.Point(271, 246)
         Me.cmdHelp10.Name = "cmdHelp10"
         Me.cmdHelp10.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp10.TabIndex = 23
@@ -292,7 +292,7 @@ Partial Class frmINTRA2Ter
         'txtDato11
         '
         Me.txtDato11.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDato11.Location = New System.Drawing.Point(220, 272)
+        Me.txtDato11.Location = New System.Drawing.Point(232, 272)
         Me.txtDato11.MaxLength = 8
         Me.txtDato11.Name = "txtDato11"
         Me.txtDato11.Size = New System.Drawing.Size(70, 20)
@@ -303,7 +303,7 @@ Partial Class frmINTRA2Ter
         '
         Me.cmdHelp11.BackColor = System.Drawing.SystemColors.Control
         Me.cmdHelp11.Image = CType(resources.GetObject("cmdHelp11.Image"), System.Drawing.Image)
-        Me.cmdHelp11.Location = New System.Drawing.Point(296, 272)
+        Me.cmdHelp11.Location = New System.Drawing.Point(308, 272)
         Me.cmdHelp11.Name = "cmdHelp11"
         Me.cmdHelp11.Size = New System.Drawing.Size(20, 20)
         Me.cmdHelp11.TabIndex = 26
@@ -320,7 +320,7 @@ Partial Class frmINTRA2Ter
         'txtDato12
         '
         Me.txtDato12.DecimalDigits = 0
-        Me.txtDato12.Location = New System.Drawing.Point(220, 298)
+        Me.txtDato12.Location = New System.Drawing.Point(232, 298)
         Me.txtDato12.MaxLength = 13
         Me.txtDato12.Name = "txtDato12"
         Me.txtDato12.Size = New System.Drawing.Size(98, 20)
@@ -352,7 +352,7 @@ Partial Class frmINTRA2Ter
         Me.AcceptButton = Me.cmdOK
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(520, 367)
+        Me.ClientSize = New System.Drawing.Size(530, 382)
         Me.ControlBox = False
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdOK)

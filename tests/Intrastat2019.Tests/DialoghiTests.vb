@@ -7,7 +7,6 @@ Imports System.Windows.Forms
 Public Class DialoghiTests
     Implements IDisposable
 
-    Private Const Privati As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
     Private ReadOnly Messaggi As New List(Of String)
     Private Risposta As DialogResult = DialogResult.No
     Private WithEvents Risponditore As New Timer With {.Interval = 50}
@@ -16,8 +15,7 @@ Public Class DialoghiTests
 
     Public Sub New()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
-        basModulo.Base = New ADODB.Connection
-        basModulo.Base.Open(NuovoFileDati())
+        ApriBaseDiProva()
         For i As Integer = 0 To UBound(basModulo.Dato)
             basModulo.Dato(i) = ""
         Next
@@ -25,31 +23,23 @@ Public Class DialoghiTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Risponditore.Dispose()
+        ' La finestra si chiude prima del timer: alla chiusura un campo può ancora mostrare un avviso.
         If Finestra IsNot Nothing Then Finestra.Dispose()
+        Risponditore.Dispose()
         basModulo.Base.Close()
+        Environment.SetEnvironmentVariable("INTRASTAT_REGISTRO_IVA", Nothing)
         Threading.Thread.CurrentThread.CurrentCulture = Cultura
     End Sub
 
     Private Sub Risponditore_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Risponditore.Tick
         For Each f As Form In Application.OpenForms
             If f.GetType.Name = "MessageBoxForm" Then
-                Messaggi.Add(f.GetType.GetField("msgbox_text", Privati).GetValue(f))
+                Messaggi.Add(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                 f.DialogResult = Risposta
                 Exit For
             End If
         Next
     End Sub
-
-    Private Shared Function Membro(ByVal Oggetto As Object, ByVal Nome As String) As Object
-        Return Oggetto.GetType.GetProperty(Nome, Privati).GetValue(Oggetto)
-    End Function
-
-    ' L'istanza predefinita di un modulo del programma (My.Forms), la stessa che usano le finestre.
-    Private Shared Function Predefinita(ByVal Nome As String) As Form
-        Dim Forms As Object = GetType(frmINTRA1Bis).Assembly.GetType("Intrastat2019.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Return Membro(Forms, Nome)
-    End Function
 
     Private Sub Apri(ByVal f As Form, Optional ByVal Modifica As Boolean = False, Optional ByVal CliFor As Boolean = False, Optional ByVal Ft As Boolean = False)
         Finestra = f
@@ -74,7 +64,7 @@ Public Class DialoghiTests
         For Each Campo In Campi
             For Each Tasto In {("."c, ","c), ("-"c, ChrW(0))}
                 Dim e As New KeyPressEventArgs(Tasto.Item1)
-                GetType(Control).GetMethod("OnKeyPress", Privati).Invoke(Membro(Campo.Item1, Campo.Item2), {e})
+                GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Membro(Campo.Item1, Campo.Item2), {e})
                 Assert.Equal(Tasto.Item2, e.KeyChar)
             Next
             Campo.Item1.Dispose()
@@ -139,6 +129,7 @@ Public Class DialoghiTests
     <InlineData("129273398", "Codice IVA Corretto.")>
     <InlineData("123456789", "Codice IVA errato.")>
     Public Sub ControlloInLineaDelCodiceIVA(ByVal Codice As String, ByVal Atteso As String)
+        Environment.SetEnvironmentVariable("INTRASTAT_REGISTRO_IVA", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "RegistroIVA.txt"))
         Apri(New frmINTRA1Bis)
         C("txtDato2").Text = "DE" : C("txtDato3").Text = Codice
         C("cmdControlloVAT").PerformClick()
