@@ -26,7 +26,7 @@ Public Class frmInvioTelematico
         Dim rs As New ADODB.Recordset
         IDModello = CLng(Val(frmModello.lblID.Text))
         txtCartella.Text = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
-        rs.Open("SELECT * FROM M_INTRA_FRONTESPIZIO WHERE ID=" & IDModello, Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+        ApriPerID(rs, "SELECT * FROM M_INTRA_FRONTESPIZIO WHERE ID=?", IDModello, ADODB.LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             lblAzienda.Text = Trim(rs("RagioneSociale").Value & " " & rs("Nome").Value) & "  P.IVA " & rs("PartitaIVA").Value
             lblModello.Text = If(rs("TIPO").Value = "C", "Mod. INTRA-1 (cessioni)", "Mod. INTRA-2 (acquisti)")
@@ -38,6 +38,17 @@ Public Class frmInvioTelematico
             Next
         End If
         rs.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Apre rs sulla Sql, il cui "?" riceve come parametro l'ID della dichiarazione.
+    ''' </summary>
+    Private Sub ApriPerID(ByVal rs As ADODB.Recordset, ByVal Sql As String, ByVal ID As Long, ByVal Blocco As ADODB.LockTypeEnum)
+        Dim Cmd As New ADODB.Command
+        Cmd.ActiveConnection = Base
+        Cmd.CommandText = Sql
+        Cmd.Parameters.Append(Cmd.CreateParameter("ID", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, , ID))
+        rs.Open(Cmd, , ADODB.CursorTypeEnum.adOpenForwardOnly, Blocco)
     End Sub
 
     Private Sub cmdSfoglia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSfoglia.Click
@@ -70,7 +81,7 @@ ErroreGestito:
     Public Function CreaFile(ByVal ID As Long, ByVal Cartella As String) As String
         Dim rs As New ADODB.Recordset
         Dim rsMax As New ADODB.Recordset
-        rs.Open("SELECT * FROM M_INTRA_FRONTESPIZIO WHERE ID=" & ID, Base, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+        ApriPerID(rs, "SELECT * FROM M_INTRA_FRONTESPIZIO WHERE ID=?", ID, ADODB.LockTypeEnum.adLockOptimistic)
         If Val(rs("NRIFERIMENTO").Value & "") = 0 Then
             rsMax.Open("SELECT MAX(NRIFERIMENTO) FROM M_INTRA_FRONTESPIZIO", Base)
             rs("NRIFERIMENTO").Value = Val(rsMax(0).Value & "") + 1
@@ -115,7 +126,7 @@ ErroreGestito:
             Dim Parti() As String = Split(Tracciati(rs("TIPO").Value & Sezione), " ")
             Dim Numero As Integer = 0
             Dim Totale As Double = 0
-            rsD.Open("SELECT * FROM " & Parti(0) & " WHERE ID=" & rs("ID").Value & " ORDER BY C01PROGRESSIVO", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+            ApriPerID(rsD, "SELECT * FROM " & Parti(0) & " WHERE ID=? ORDER BY C01PROGRESSIVO", rs("ID").Value, ADODB.LockTypeEnum.adLockReadOnly)
             Do Until rsD.EOF
                 Numero += 1
                 Dim Riga As String = Fisso & Sezione & Campo(Numero, 5, "9")

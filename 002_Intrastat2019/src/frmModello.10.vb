@@ -32,6 +32,7 @@ Partial Public Class frmModello
             End If
         Next
         If Not Modifica Then
+            Riga(Griglia.RootTable.Columns(0).DataMember) = Griglia.RowCount + 1
             Tabella.Rows.Add(Riga)
             Griglia.Row = Griglia.RowCount - 1
         End If

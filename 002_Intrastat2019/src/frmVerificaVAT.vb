@@ -82,7 +82,7 @@ Public Class frmVerificaVAT
                 ' Column positions differ per section, so the cells are chosen by the grid's name.
                 Select Case rptcTmp.Name
                     Case "rptcListaBis"
-                        myProgressivo = Val(myDrDettaglio.Cells(0).Value & "")
+                        myProgressivo = myDrDettaglio.Cells(0).Value
                         cStato = myDrDettaglio.Cells(1).Value
                         cCodiceIVA = myDrDettaglio.Cells(2).Value
                         cMotivo = ""
@@ -99,19 +99,19 @@ Public Class frmVerificaVAT
                         End If
 
                     Case "rptcListaQuater"
-                        myProgressivo = Val(myDrDettaglio.Cells(0).Value & "")
+                        myProgressivo = myDrDettaglio.Cells(0).Value
                         cStato = myDrDettaglio.Cells(1).Value
                         cCodiceIVA = myDrDettaglio.Cells(2).Value
                         cMotivo = ""
 
                     Case "rptcListaTer"
-                        myProgressivo = Val(myDrDettaglio.Cells(0).Value & "")
+                        myProgressivo = myDrDettaglio.Cells(0).Value
                         cStato = myDrDettaglio.Cells(4).Value
                         cCodiceIVA = myDrDettaglio.Cells(5).Value
                         cMotivo = ""
 
                     Case "rptcListaQuinquies"
-                        myProgressivo = Val(myDrDettaglio.Cells(0).Value & "")
+                        myProgressivo = myDrDettaglio.Cells(0).Value
                         cStato = myDrDettaglio.Cells(5).Value
                         cCodiceIVA = myDrDettaglio.Cells(6).Value
                         cMotivo = ""

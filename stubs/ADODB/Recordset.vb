@@ -24,9 +24,21 @@ Namespace ADODB
         Private Nuova As Boolean
         Private Modifiche As New Dictionary(Of Integer, Object)
 
+        ' Valori dei "?" della SELECT, quando il recordset si apre su un Command.
+        Private Valori As Object()
+
+        ' Come ADO: aperto su un Command prende testo, connessione e valori dei parametri da quello.
+        Public Sub Open(ByVal Source As Command, Optional ByVal ActiveConnection As Object = Nothing, Optional ByVal CursorType As CursorTypeEnum = CursorTypeEnum.adOpenForwardOnly, Optional ByVal LockType As LockTypeEnum = LockTypeEnum.adLockReadOnly)
+            Apri(Source.CommandText, Source.ActiveConnection, CursorType, LockType, Source.Parameters.Select(Function(p) p.Value).ToArray)
+        End Sub
+
         Public Sub Open(ByVal Source As String, ByVal ActiveConnection As Connection, Optional ByVal CursorType As CursorTypeEnum = CursorTypeEnum.adOpenForwardOnly, Optional ByVal LockType As LockTypeEnum = LockTypeEnum.adLockReadOnly)
+            Apri(Source, ActiveConnection, CursorType, LockType, New Object() {})
+        End Sub
+
+        Private Sub Apri(ByVal Source As String, ByVal ActiveConnection As Connection, ByVal CursorType As CursorTypeEnum, ByVal LockType As LockTypeEnum, ByVal Parametri As Object())
             If Aperto Then Throw New InvalidOperationException("Operazione non consentita se l'oggetto è aperto.")
-            Conn = ActiveConnection : Sql = Source : Cursore = CursorType : Blocco = LockType
+            Conn = ActiveConnection : Sql = Source : Cursore = CursorType : Blocco = LockType : Valori = Parametri
             Righe = Nothing : Nomi = Nothing : Pos = 0 : Nuova = False : Modifiche.Clear() : Dichiarati.Clear()
             Tabella = Regex.Match(Source, "\bFROM\s+\[?([^\s\]]+)", RegexOptions.IgnoreCase).Groups(1).Value
             If Conn.CartellaTesto IsNot Nothing Then
@@ -59,7 +71,11 @@ Namespace ADODB
             Dim Testo As String = If(ConChiave, Regex.Replace(Sql, "^\s*SELECT\s+\*", "SELECT rowid AS RIGAID_, *", RegexOptions.IgnoreCase), Sql)
             Dim Primo As Integer = If(ConChiave, 1, 0)
             Righe = New List(Of Object()) : Chiavi = New List(Of Long) : Nomi = New List(Of String) : Tipi = New List(Of Type)
-            Using Cmd As New SqliteCommand(Testo, Conn.Db), Dr = Cmd.ExecuteReader()
+            Using Cmd As New SqliteCommand(Testo, Conn.Db)
+                For Each v As Object In Valori
+                    Cmd.Parameters.Add(New SqliteParameter With {.Value = v})
+                Next
+                Using Dr As SqliteDataReader = Cmd.ExecuteReader()
                 For i As Integer = Primo To Dr.FieldCount - 1
                     Nomi.Add(Dr.GetName(i))
                     Tipi.Add(If(Dr.GetFieldType(i) Is GetType(Long), GetType(Integer), Dr.GetFieldType(i)))
@@ -72,6 +88,7 @@ Namespace ADODB
                     Righe.Add(R)
                     Chiavi.Add(If(ConChiave, Dr.GetInt64(0), 0L))
                 End While
+                End Using
             End Using
         End Sub
 

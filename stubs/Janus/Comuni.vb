@@ -50,6 +50,12 @@ Namespace Janus.Windows.EditControls
                 suggerimento.SetToolTip(Me, value)
             End Set
         End Property
+
+        ' Mono non scrive il testo di un pulsante alto meno di 22 pixel: lo scrive qui.
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If Height < 22 Then TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, If(Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoClipping Or TextFormatFlags.SingleLine)
+        End Sub
     End Class
 
     Public Class UICheckBox
