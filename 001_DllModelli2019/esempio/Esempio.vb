@@ -13,6 +13,17 @@ Module Esempio
         Dim FilePdf As String = Path.GetFullPath(If(Argomenti.Length > 2, Argomenti(2), "Intra" & Argomenti(1) & ".pdf"))
         If File.Exists(FilePdf) Then File.Delete(FilePdf)
 
+        ' La libreria scrive date e importi nella cultura del chiamante: come il programma
+        ' (frmStart_Load), l'esempio usa quella italiana.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        With Threading.Thread.CurrentThread.CurrentCulture
+            .NumberFormat.CurrencyDecimalSeparator = ","
+            .NumberFormat.CurrencyGroupSeparator = "."
+            .NumberFormat.NumberDecimalSeparator = ","
+            .NumberFormat.NumberGroupSeparator = "."
+            .DateTimeFormat.DateSeparator = "/"
+        End With
+
         ' IniziaStampa chiede la data con frmData.ShowDialog, che gira i messaggi di questo thread:
         ' questo timer conferma la data proposta (oggi) con il suo OK e chiude i messaggi, cosi'
         ' l'esempio non aspetta nessuno.

@@ -346,8 +346,8 @@ Partial Public Class frmModello
                 Base.Execute("DELETE * FROM M_INTRA_1_QUINQUIES WHERE ID=" & CLng(lblID.Text) & "")
             End If
             If rptcListaQuinquies.RowCount > 0 Then
-                pgbTempo.Maximum = dsQuiquies.Tables("M_INTRA_1_QUINQUIES").Rows.Count
                 pgbTempo.Maximum = rptcListaQuinquies.RowCount
+                pgbTempo.Maximum = dsQuiquies.Tables("M_INTRA_1_QUINQUIES").Rows.Count
                 pgbTempo.Value = pgbTempo.Minimum
 
                 db.Open("SELECT * FROM M_INTRA_1_QUINQUIES", Base, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)

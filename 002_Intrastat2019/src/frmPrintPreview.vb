@@ -15,7 +15,10 @@ Public Class frmPrintPreview
     Private Sub cmdStampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStampa.Click
         Using dlgStampa As New PrintDialog
             dlgStampa.Document = ppcAnteprima.Document
-            If dlgStampa.ShowDialog(Me) = DialogResult.OK Then ppcAnteprima.Document.Print()
+            If dlgStampa.ShowDialog(Me) = DialogResult.OK Then
+                ppcAnteprima.Document.PrintController = New StandardPrintController
+                ppcAnteprima.Document.Print()
+            End If
         End Using
     End Sub
 

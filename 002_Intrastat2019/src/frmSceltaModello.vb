@@ -5,7 +5,8 @@
 Public Class frmSceltaModello
 
     ''' <summary>
-    ''' Tipo "C" INTRA-1 (cessioni), "A" INTRA-2 (acquisti). La scelta riparte da "Nuovo modello".
+    ''' Tipo "C" INTRA-1 (cessioni), "A" INTRA-2 (acquisti). La scelta riparte da "Nuovo modello" e
+    ''' senza l'esito precedente, che Mono non azzera a ogni ShowDialog.
     ''' </summary>
     Public Sub SceltaModelloPassaTipo(ByVal Tipo As String)
         If Tipo = "C" Then
@@ -14,6 +15,7 @@ Public Class frmSceltaModello
             grpScelta.Text = "Modello INTRA-2 (acquisti)"
         End If
         optNuovo.Checked = True
+        Me.DialogResult = DialogResult.None
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click

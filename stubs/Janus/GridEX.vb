@@ -566,7 +566,7 @@ Namespace Janus.Windows.GridEX
 
         Private Sub SelezionaRiga()
             If _riga < 0 OrElse _riga >= MyBase.Rows.Count Then Return
-            Dim c As DataGridViewColumn = Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+            Dim c As DataGridViewColumn = Columns.Cast(Of DataGridViewColumn).FirstOrDefault(Function(x) x.Visible)
             If c IsNot Nothing Then CurrentCell = MyBase.Rows(_riga).Cells(c.Index)
         End Sub
 

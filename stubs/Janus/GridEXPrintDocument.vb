@@ -20,7 +20,9 @@ Namespace Janus.Windows.GridEX
         Protected Overrides Sub OnPrintPage(e As PrintPageEventArgs)
             MyBase.OnPrintPage(e)
             Dim g As Graphics = e.Graphics
-            Dim m As Rectangle = e.MarginBounds
+            ' Drawn in points: Mono's print surface places text in points whatever the page unit.
+            g.PageUnit = GraphicsUnit.Point
+            Dim m As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
             Dim centro As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
             Using f As New Font(GridEX.Font.FontFamily, 8), fg As New Font(GridEX.Font.FontFamily, 8, FontStyle.Bold)
                 Dim hr As Single = f.GetHeight(g) + 4

@@ -193,6 +193,33 @@ Public Class ModelloTests
         Assert.Equal({"Mod. INTRA-1 Bis (1)", "123456789", "-"}, {C("tabModello").TabPages(1).Text, Griglia(1).GetRow.Cells(2).Value, Griglia(2).GetRow.Cells(6).Value})
     End Sub
 
+    ' Dopo un inserimento il rigo evidenziato è il nuovo: è quello che Modifica ed Elimina cambiano.
+    <Fact> Public Sub ModificaEdEliminaAgisconoSulRigoEvidenziato()
+        Apri("A", Scheda:=1)
+        Inserisci(1000)
+        Griglia(1).Row = 0
+        Inserisci(500)
+        Dim Vista As DataGridView = Griglia(1)
+        Inserisci(700, Chiave:="cmdModifica")
+        Assert.Equal("700", Vista.Rows(Vista.SelectedRows(0).Index).Cells(3).Value)
+        Comando("cmdElimina")
+        Assert.Equal({"1", "1000", "1.000"}, {C("lblRighe1").Text, C("lblTot1").Text, Vista.CurrentRow.Cells(3).Value})
+    End Sub
+
+    <Fact> Public Sub SalvaDichiarazioneRiapertaDopoEliminazioneQuinquies()
+        Apri("C", Scheda:=4)
+        Inserisci(100)
+        Inserisci(200)
+        Comando("cmdSalva")
+        Dim ID As Long = C("lblID").Text
+        M.Dispose()
+        Apri("C", ID, 4)
+        Comando("cmdElimina")
+        Comando("cmdSalva")
+        Assert.Empty(Messaggi)
+        Assert.Equal(1, Conta("SELECT COUNT(*) FROM M_INTRA_1_QUINQUIES"))
+    End Sub
+
     <Fact> Public Sub EliminaDichiarazione()
         Apri("C", Scheda:=1)
         Inserisci(100)
