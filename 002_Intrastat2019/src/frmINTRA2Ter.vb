@@ -133,10 +133,7 @@ Errore:
     ''' L'importo in valuta serve solo per gli Stati che non hanno l'euro.
     ''' </summary>
     Private Sub AbilitaCampoImportoInValuta() Handles txtDato5.TextChanged
-        Select Case txtDato5.Text
-            Case "BG", "CZ", "DK", "HR", "HU", "PL", "RO", "SE", "GB" : txtDato9.Enabled = True
-            Case Else : txtDato9.Enabled = False
-        End Select
+        txtDato9.Enabled = Not StatoConValutaEuro(txtDato5.Text)
     End Sub
 
 End Class

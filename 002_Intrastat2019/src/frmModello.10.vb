@@ -62,8 +62,7 @@ Partial Public Class frmModello
         If Riga Is Nothing Then Exit Sub
         ' Importo del rigo: colonna 3 nel Bis e nel Quater, 7 nel Ter (negativo col segno "-") e nel Quinquies.
         Dim k As Integer = If(Griglia Is rptcListaBis Or Griglia Is rptcListaQuater, 3, 7)
-        Dim Importo As Double = If(IsNumeric(Riga.Cells(k).Value), CDbl(Riga.Cells(k).Value), 0)
-        If Griglia Is rptcListaTer AndAlso Riga.Cells(6).Value & "" = "-" Then Importo = -Importo
+        Dim Importo As Double = ImportoConSegno(Riga.Cells(k).Value & "", If(Griglia Is rptcListaTer, Riga.Cells(6).Value & "", ""))
         Riga.DataRow.Delete()
         CalcolaTotali(Griglia, Importo, 0)
     End Sub
