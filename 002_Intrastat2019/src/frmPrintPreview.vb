@@ -26,4 +26,14 @@ Public Class frmPrintPreview
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' Once it has drawn the document, Mono's preview control leaves its hidden "Printing" status form
+    ''' open, and that would keep the program running after its last window is closed.
+    ''' </summary>
+    Private Sub frmPrintPreview_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Name = "PrintingDialog").ToList
+            f.Close()
+        Next
+    End Sub
+
 End Class

@@ -68,6 +68,19 @@ Public Class VerificaTests
         Chiudi(f)
     End Sub
 
+    ' Once it has drawn the list, Mono's preview leaves its hidden "Printing" form open; closed, the preview takes it away.
+    <Fact>
+    Public Sub AnteprimaChiusaNonLasciaFinestreAperte()
+        Dim f As Form = Controlla(True)
+        Membro(f, "cmdStampa").PerformClick()
+        Dim Anteprima As Form = Application.OpenForms.OfType(Of frmPrintPreview).Single
+        Anteprima.Refresh()
+        Application.DoEvents()
+        Anteprima.Close()
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) x.Name = "PrintingDialog")
+        Chiudi(f)
+    End Sub
+
     <Fact>
     Public Sub ServizioNonDisponibileElencaLeRigheSuccessive()
         Dim f As Form = Controlla(False)
