@@ -27,8 +27,8 @@ Public Class frmPrintPreview
     End Sub
 
     ''' <summary>
-    ''' Once it has drawn the document, Mono's preview control leaves its hidden "Printing" status form
-    ''' open, and that would keep the program running after its last window is closed.
+    ''' Disegnato il documento, l'anteprima di Mono lascia aperta la sua finestra nascosta "Printing",
+    ''' che terrebbe in vita il programma dopo la chiusura dell'ultima finestra: la chiude con sé.
     ''' </summary>
     Private Sub frmPrintPreview_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Name = "PrintingDialog").ToList
