@@ -8,8 +8,12 @@ Public Class frmPrintPreview
 
     Public Overloads Sub Show(ByVal Documento As PrintDocument, ByVal Proprietario As IWin32Window, ByVal Titolo As String)
         Me.Text = Titolo
+        ' Il gestore di stampa lasciato sul documento da un'anteprima precedente disegnerebbe in quella, già chiusa.
+        Documento.PrintController = New StandardPrintController
         ppcAnteprima.Document = Documento
         MyBase.Show(Proprietario)
+        ' Mono non chiude le finestre di proprietà con il loro proprietario.
+        AddHandler Owner.FormClosed, Sub() Me.Close()
     End Sub
 
     Private Sub cmdStampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStampa.Click

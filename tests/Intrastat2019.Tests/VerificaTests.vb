@@ -81,6 +81,34 @@ Public Class VerificaTests
         Chiudi(f)
     End Sub
 
+    ' Mono's preview reuses the status controller that an earlier preview left on the document.
+    <Fact>
+    Public Sub SecondaAnteprimaDisegnaLaSuaPagina()
+        Dim f As Form = Controlla(True)
+        Dim Pagine As Integer = 0
+        AddHandler DirectCast(Membro(f, "printDocument"), Drawing.Printing.PrintDocument).PrintPage, Sub() Pagine += 1
+        For Volta As Integer = 1 To 2
+            Membro(f, "cmdStampa").PerformClick()
+            Dim Anteprima As Form = Application.OpenForms.OfType(Of frmPrintPreview).Single
+            Anteprima.Refresh()
+            Application.DoEvents()
+            Anteprima.Close()
+            Assert.Equal(Volta, Pagine)
+        Next
+        Chiudi(f)
+    End Sub
+
+    ' Mono closes no owned forms with their owner.
+    <Fact>
+    Public Sub AnteprimaSiChiudeConLaFinestraCheLaApre()
+        Dim f As Form = Controlla(True)
+        Membro(f, "cmdStampa").PerformClick()
+        Application.OpenForms.OfType(Of frmPrintPreview).Single.Refresh()
+        Application.DoEvents()
+        Chiudi(f)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) TypeOf x Is frmPrintPreview OrElse x.Name = "PrintingDialog")
+    End Sub
+
     <Fact>
     Public Sub ServizioNonDisponibileElencaLeRigheSuccessive()
         Dim f As Form = Controlla(False)
