@@ -42,6 +42,14 @@ Public Class VerificaTests
         Return Righe.ToArray
     End Function
 
+    ' Preme "Stampa elenco" e lascia che l'anteprima disegni la pagina.
+    Private Function Anteprima(ByVal f As Form) As Form
+        Membro(f, "cmdStampa").PerformClick()
+        Anteprima = Application.OpenForms.OfType(Of frmPrintPreview).Single
+        Anteprima.Refresh()
+        Application.DoEvents()
+    End Function
+
     Private Sub Chiudi(ByVal f As Form)
         f.Close()
         Predefinita("frmModello").Dispose()
@@ -62,9 +70,7 @@ Public Class VerificaTests
         Assert.Equal({"DE 12345 ROSSI GMBH Codice IVA formalmente errato."}, Errati(f))
         Assert.Equal("Codici iva controllati: 3 Errati: 1 Corretti: 2", Membro(Predefinita("frmModello"), "lblControlloPIVA1").Text)
 
-        Membro(f, "cmdStampa").PerformClick()
-        Dim Anteprima As Form = Application.OpenForms.Cast(Of Form).Single(Function(x) x.Name = "frmPrintPreview")
-        Anteprima.Close()
+        Anteprima(f).Close()
         Chiudi(f)
     End Sub
 
@@ -72,11 +78,7 @@ Public Class VerificaTests
     <Fact>
     Public Sub AnteprimaChiusaNonLasciaFinestreAperte()
         Dim f As Form = Controlla(True)
-        Membro(f, "cmdStampa").PerformClick()
-        Dim Anteprima As Form = Application.OpenForms.OfType(Of frmPrintPreview).Single
-        Anteprima.Refresh()
-        Application.DoEvents()
-        Anteprima.Close()
+        Anteprima(f).Close()
         Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) x.Name = "PrintingDialog")
         Chiudi(f)
     End Sub
@@ -88,11 +90,7 @@ Public Class VerificaTests
         Dim Pagine As Integer = 0
         AddHandler DirectCast(Membro(f, "printDocument"), Drawing.Printing.PrintDocument).PrintPage, Sub() Pagine += 1
         For Volta As Integer = 1 To 2
-            Membro(f, "cmdStampa").PerformClick()
-            Dim Anteprima As Form = Application.OpenForms.OfType(Of frmPrintPreview).Single
-            Anteprima.Refresh()
-            Application.DoEvents()
-            Anteprima.Close()
+            Anteprima(f).Close()
             Assert.Equal(Volta, Pagine)
         Next
         Chiudi(f)
@@ -102,9 +100,7 @@ Public Class VerificaTests
     <Fact>
     Public Sub AnteprimaSiChiudeConLaFinestraCheLaApre()
         Dim f As Form = Controlla(True)
-        Membro(f, "cmdStampa").PerformClick()
-        Application.OpenForms.OfType(Of frmPrintPreview).Single.Refresh()
-        Application.DoEvents()
+        Anteprima(f)
         Chiudi(f)
         Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) TypeOf x Is frmPrintPreview OrElse x.Name = "PrintingDialog")
     End Sub
