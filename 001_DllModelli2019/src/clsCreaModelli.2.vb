@@ -45,6 +45,7 @@ Partial Public Class clsCreaModelli
         Call ChiediData()
 
         Call ApriDataBase(ConnnessioneVista)
+        Try
 
         ' When the template check fails, nothing is read or printed, but Base is still closed at
         ' the end.
@@ -1295,9 +1296,12 @@ Partial Public Class clsCreaModelli
 
         End If
 
-        ' Base is closed and released on every path, including when the template check failed.
+        ' Base is closed and released on every path, including when the template check failed
+        ' or a field could not be read.
+        Finally
         Base.Close()
         Base = Nothing
+        End Try
 
 
     End Function

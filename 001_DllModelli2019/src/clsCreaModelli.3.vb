@@ -42,6 +42,7 @@ Partial Public Class clsCreaModelli
         ' list is empty.
         If FrmL.lstvLista.Items.Count = 0 Then
             MsgBox("Nessuna stampa creata", vbInformation, "Controllo:")
+            myProcess.Dispose()
             Exit Sub
         End If
         Try
@@ -77,6 +78,8 @@ Partial Public Class clsCreaModelli
             End Try
         Catch ex As Exception
             MsgBox(ex.Message, vbInformation, "StampaDefinitivamente")
+        Finally
+            myProcess.Dispose()
         End Try
     End Sub
     ''' <summary>

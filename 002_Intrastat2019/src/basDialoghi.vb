@@ -57,7 +57,7 @@ Module basDialoghi
     ''' </summary>
     Friend Function CodiceIVAAccettato(ByVal Stato As TextBox, ByVal CodiceIVA As TextBox) As Boolean
         If ControlloCodiceIVAEuropeo(Stato.Text, CodiceIVA.Text) Then Return True
-        If MsgBox("Codice IVA formalmente errato. Continuare?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2, "Controllo Partita IVA Europeo") = MsgBoxResult.Yes Then Return True
+        If MsgBox("Codice IVA formalmente errato. Continuare?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Controllo Partita IVA Europeo") = MsgBoxResult.Yes Then Return True
         CodiceIVA.Focus()
         Return False
     End Function

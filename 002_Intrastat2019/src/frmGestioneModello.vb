@@ -189,8 +189,9 @@ Errori:
             Rec.Open("SELECT * FROM [SEZIONI_DOGANALI] WHERE CODICE='" & FmtSQLPar(txtSezioneDoganale.Text) & "'", Base)
             If Rec.EOF Then
                 MsgBox("Il campo 'Sezione doganale' inesistente in archivio.", vbExclamation + vbOKOnly, "Controllo")
-                txtProgressivoSede.Focus()
+                txtSezioneDoganale.Focus()
                 ControllaDati = False
+                Rec.Close()
                 Exit Function
             End If
             Rec.Close()
@@ -201,8 +202,9 @@ Errori:
                         Rec.Open("SELECT * FROM [SEZIONI_DOGANALI] WHERE CODICE='" & FmtSQLPar(txtSezioneDoganale.Text) & "'", Base)
                         If Rec.EOF Then
                             MsgBox("Il campo 'Sezione doganale' inesistente in archivio.", vbExclamation + vbOKOnly, "Controllo")
-                            txtProgressivoSede.Focus()
+                            txtSezioneDoganale.Focus()
                             ControllaDati = False
+                            Rec.Close()
                             Exit Function
                         End If
                         Rec.Close()
@@ -577,6 +579,7 @@ Errori:
                 rs.MoveNext()
 
             Loop
+            rs.Close()
 
 
             MsgBox("Dati anagrafici aggiornati.", vbInformation, "Dati anagrafici")

@@ -57,7 +57,7 @@ Public Class frmINTRA1Ter
             Case MsgBoxResult.Yes
                 cmdOK_Click(sender, e)
             Case Else
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Me.DialogResult = Windows.Forms.DialogResult.None
         End Select
     End Sub
 

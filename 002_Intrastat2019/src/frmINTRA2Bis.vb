@@ -94,7 +94,7 @@ Public Class frmINTRA2Bis
                     Me.Dispose()
                 End If
             Case Else
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Me.DialogResult = Windows.Forms.DialogResult.None
         End Select
     End Sub
 
@@ -263,7 +263,7 @@ Public Class frmINTRA2Bis
             If Not ControlloCodiceIVAEuropeo(txtDato2.Text, txtDato3.Text) Then
                 ' An invalid VAT format is only a warning. Yes keeps going with the code as typed,
                 ' and DefaultButton2 makes No the answer on Enter.
-                If MsgBox("Codice IVA formalmente errato. Continuare?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2, "Controllo Partita IVA Europeo") <> MsgBoxResult.Yes Then
+                If MsgBox("Codice IVA formalmente errato. Continuare?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Controllo Partita IVA Europeo") <> MsgBoxResult.Yes Then
                     txtDato3.Focus()
                     ControllaDati = False
                     Exit Function
@@ -554,10 +554,10 @@ Errore:
             End If
         Else
             MsgBox("Dati insufficienti per fare il controllo del codice iva.", 48, "Controllo Partita IVA Europeo")
-            If Trim(txtDato2.Text) <> "" Then
+            If Trim(txtDato2.Text) = "" Then
                 txtDato2.Focus()
             End If
-            If Trim(txtDato3.Text) <> "" Then
+            If Trim(txtDato3.Text) = "" Then
                 txtDato3.Focus()
             End If
         End If

@@ -97,7 +97,7 @@ Public Class frmINTRA2Quater
                 End If
             ' Annulla on the prompt leaves every Dato entry unchanged.
             Case Else
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Me.DialogResult = Windows.Forms.DialogResult.None
         End Select
     End Sub
     Private Sub Salva()
@@ -229,7 +229,7 @@ Public Class frmINTRA2Quater
             If ControlloCodiceIVAEuropeo(txtDato2.Text, txtDato3.Text) = False Then
                 ' A formally wrong VAT code is only a warning. No is the default button, so
                 ' pressing Enter stops the save.
-                If MsgBox("Codice IVA formalmente errato. Continuare?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Critical, "Controllo Partita IVA Europeo") = MsgBoxResult.No Then
+                If MsgBox("Codice IVA formalmente errato. Continuare?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Controllo Partita IVA Europeo") = MsgBoxResult.No Then
                     txtDato3.Focus()
                     ControllaDati = False
                     Exit Function
@@ -251,7 +251,7 @@ Public Class frmINTRA2Quater
             If (CDbl(txtDato4.Value) <> 0) Then
                 If (CDbl(txtDato5.Value) = 0) Then
                     MsgBox("Campo 'Ammontare delle operazioni in valuta' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
-                    txtDato4.Focus()
+                    txtDato5.Focus()
                     ControllaDati = False
                     Exit Function
                 End If
@@ -358,8 +358,8 @@ Denominazione_CLIFORErr:
             End If
         Else
             MsgBox("Dati insufficienti per fare il controllo del codice iva.", MsgBoxStyle.Exclamation, "Controllo Partita IVA Europeo")
-            If Trim(txtDato2.Text) <> "" Then txtDato2.Focus()
-            If Trim(txtDato3.Text) <> "" Then txtDato3.Focus()
+            If Trim(txtDato2.Text) = "" Then txtDato2.Focus()
+            If Trim(txtDato3.Text) = "" Then txtDato3.Focus()
         End If
         Me.Cursor = Cursors.Default
     End Sub

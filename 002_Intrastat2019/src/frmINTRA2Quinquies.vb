@@ -73,7 +73,7 @@ Public Class frmINTRA2Quinquies
                     Me.Dispose()
                 End If
             Case Else
-                Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                Me.DialogResult = System.Windows.Forms.DialogResult.None
         End Select
     End Sub
     Private Sub Salva()
@@ -266,7 +266,7 @@ Public Class frmINTRA2Quinquies
                 If Not ControlloCodiceIVAEuropeo(txtDato6.Text, txtDato7.Text) Then
                     ' A failed format check can be overridden by answering Yes. No is the default
                     ' button, so pressing Enter keeps the user on the VAT code.
-                    Select Case MsgBox("Codice IVA formalmente errato. Continuare?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2, "Controllo Partita IVA Europeo")
+                    Select Case MsgBox("Codice IVA formalmente errato. Continuare?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "Controllo Partita IVA Europeo")
                         Case MsgBoxResult.No
                             txtDato7.Focus()
                             ControllaDati = False
@@ -450,10 +450,10 @@ ERR_txtfornitore_LostFocus:
             End If
         Else
             MsgBox("Dati insufficienti per fare il controllo del codice iva.", MsgBoxStyle.Exclamation, "Controllo Partita IVA Europeo")
-            If Trim(txtDato6.Text) <> "" Then
+            If Trim(txtDato6.Text) = "" Then
                 txtDato6.Focus()
             End If
-            If Trim(txtDato7.Text) <> "" Then
+            If Trim(txtDato7.Text) = "" Then
                 txtDato7.Focus()
             End If
         End If

@@ -1413,6 +1413,11 @@ ErroreGestito:
         If basGestioneErrore.GestioneERRORE(Err.Number, Err.Description, Me.Text & " cmdImporta_Click", False) <> "N" Then
             Resume Next
         End If
+        ' On "N" the file is closed and the form given back to the user.
+        If rstO.State = ADODB.ObjectStateEnum.adStateOpen Then rstO.Close()
+        If dbsO.State = ADODB.ObjectStateEnum.adStateOpen Then dbsO.Close()
+        Me.UseWaitCursor = False
+        Me.Enabled = True
     End Sub
     ''' <summary>
     ''' Removes spaces, dots, hyphens, colons, semicolons and commas, then trims, so " IT 12.345-678

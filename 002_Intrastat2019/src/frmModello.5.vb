@@ -84,13 +84,13 @@ Partial Public Class frmModello
                             udMese.Text = Format(CInt(r.Fields("PERIODO").Value) + 1, "00")
                             Select Case CInt(r.Fields("PERIODO").Value) + 1
                                 Case 1, 2, 3
-                                    udTrimestre.Text = "2"
-                                Case 4, 5, 6
-                                    udTrimestre.Text = "3"
-                                Case 7, 8, 9
-                                    udTrimestre.Text = "4"
-                                Case 10, 11, 12
                                     udTrimestre.Text = "1"
+                                Case 4, 5, 6
+                                    udTrimestre.Text = "2"
+                                Case 7, 8, 9
+                                    udTrimestre.Text = "3"
+                                Case 10, 11, 12
+                                    udTrimestre.Text = "4"
                             End Select
                         Else
                             udMese.Text = "12"

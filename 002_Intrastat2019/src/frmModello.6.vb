@@ -225,15 +225,14 @@ Partial Public Class frmModello
                         ' On an empty grid nothing happens: no dialog opens and Dato is not
                         ' filled.
                         If Not qualeRptc.RowCount = 0 Then
-                            ' Once reached, On Error Resume Next stays in effect for the rest of
-                            ' this handler, so a later error in RiempiDati, the dialog or
-                            ' AggiungiRiga is skipped silently instead of raised. With no selected
+                            ' On Error Resume Next covers only the row lookup: with no selected
                             ' row, SelectedItems(0) fails, curRow1 stays Nothing and the handler
-                            ' exits without changing the grid.
+                            ' exits without changing the grid. On Error GoTo 0 then lets a later
+                            ' error in RiempiDati, the dialog or AggiungiRiga be raised.
                             On Error Resume Next
                             Dim curRow1 As Janus.Windows.GridEX.GridEXRow = qualeRptc.SelectedItems(0).GetRow
                             If curRow1 Is Nothing Then Exit Sub
-                            Error 0
+                            On Error GoTo 0
                             ' recupero le informazioni nella tabella (N.B. I dati da caricare in base al tipo modello (IN=INTRA1BIS/OUT=INTRA2BIS)
                             Call RiempiDati(qualeRptc)
                             ' richiamo la form che inserirà le righe nella griglia
@@ -259,7 +258,7 @@ Partial Public Class frmModello
                             On Error Resume Next
                             Dim curRow1 As Janus.Windows.GridEX.GridEXRow = qualeRptc.SelectedItems(0).GetRow
                             If curRow1 Is Nothing Then Exit Sub
-                            Error 0
+                            On Error GoTo 0
                             ' recupero le informazioni nella tabella (N.B. I dati da caricare in base al tipo modello (IN=INTRA1Ter/OUT=INTRA2Ter)
                             Call RiempiDati(qualeRptc)
                             ' richiamo la form che inserirà le righe nella griglia
@@ -285,7 +284,7 @@ Partial Public Class frmModello
                             On Error Resume Next
                             Dim curRow1 As Janus.Windows.GridEX.GridEXRow = qualeRptc.SelectedItems(0).GetRow
                             If curRow1 Is Nothing Then Exit Sub
-                            Error 0
+                            On Error GoTo 0
                             ' recupero le informazioni nella tabella (N.B. I dati da caricare in base al tipo modello (IN=INTRA1Quater/OUT=INTRA2Quater)
                             Call RiempiDati(qualeRptc)
                             ' richiamo la form che inserirà le righe nella griglia
@@ -313,7 +312,7 @@ Partial Public Class frmModello
                             On Error Resume Next
                             Dim curRow1 As Janus.Windows.GridEX.GridEXRow = qualeRptc.SelectedItems(0).GetRow
                             If curRow1 Is Nothing Then Exit Sub
-                            Error 0
+                            On Error GoTo 0
                         Else
                             Exit Select
                         End If

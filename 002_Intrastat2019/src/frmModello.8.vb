@@ -129,6 +129,7 @@ Partial Public Class frmModello
                 strDati(10) = dbA.Fields("ProgressivoSede").Value
             End If
         End If
+        dbA.Close()
 
         ' These fields are overwritten on every save. The cover always reflects the registry at
         ' the time of saving, not when it was first created.
@@ -587,10 +588,16 @@ Partial Public Class frmModello
         Exit Sub
 
 errori:
-        ' GestioneERRORE decides how to go on. On "N" the method leaves at once. Any other answer
-        ' resumes at the statement after the one that failed, so the save carries on with the
-        ' remaining steps.
+        ' GestioneERRORE decides how to go on. On "N" the method closes the open recordsets, gives
+        ' the form back as at the normal end and leaves. Any other answer resumes at the statement
+        ' after the one that failed, so the save carries on with the remaining steps.
         If GestioneERRORE(Err().Number, Err().Description, Me.Text & " Salva", False) = "N" Then
+            If db.State = ObjectStateEnum.adStateOpen Then db.Close()
+            If dbA.State = ObjectStateEnum.adStateOpen Then dbA.Close()
+            Me.Cursor = Cursors.Default
+            Me.Enabled = True
+            stbPanelLeftTempo.Visible = False
+            pgbTempo.Visible = False
             Exit Sub
         Else
             Resume Next

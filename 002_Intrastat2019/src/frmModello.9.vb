@@ -173,10 +173,9 @@ Partial Public Class frmModello
                 lblTerNR.Text = rsB.RecordCount
                 tabModello.TabPages(2).Text = "Mod. INTRA-1 Ter (" & rsB.RecordCount & ")"
                 ' The Ter total is the sum of the rows not signed '-' minus the sum of the rows
-                ' signed '-'. For example, 1000 unsigned and 200 signed '-' give 800. In SQL a
-                ' NULL C07SEGNO satisfies neither condition, so such rows are left out of both
-                ' sums.
-                rsDasommare.Open("SELECT SUM(C08AMMONTAREEURO) FROM M_INTRA_1_TER" & Condizione & " AND C07SEGNO<>'-'", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+                ' signed '-'. For example, 1000 unsigned and 200 signed '-' give 800. A NULL
+                ' C07SEGNO is named in the first condition, so such rows count as positive.
+                rsDasommare.Open("SELECT SUM(C08AMMONTAREEURO) FROM M_INTRA_1_TER" & Condizione & " AND (C07SEGNO<>'-' OR C07SEGNO IS NULL)", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If Not IsDBNull(rsDasommare(0).Value) Then
                     lblTerAmmontare.Text = ArrotondaImporto(rsDasommare(0).Value)
                 Else
@@ -250,7 +249,7 @@ Partial Public Class frmModello
                 tabModello.TabPages(2).Text = "Mod. INTRA-2 Ter (" & rsB.RecordCount & ")"
                 ' Same signed total as for INTRA-1 Ter: the unsigned sum minus the sum of the rows
                 ' signed '-'.
-                rsDasommare.Open("SELECT SUM(C08AMMONTAREEURO) FROM M_INTRA_2_TER" & Condizione & " AND C07SEGNO<>'-'", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+                rsDasommare.Open("SELECT SUM(C08AMMONTAREEURO) FROM M_INTRA_2_TER" & Condizione & " AND (C07SEGNO<>'-' OR C07SEGNO IS NULL)", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If Not IsDBNull(rsDasommare(0).Value) Then
                     lblTerAmmontare.Text = ArrotondaImporto(rsDasommare(0).Value)
                 Else
@@ -309,6 +308,11 @@ errori:
         If GestioneERRORE(Err.Number, Err.Description, Me.Text & " RichiamaModelloEsistente", False) <> "N" Then
             Resume Next
         End If
+        ' On "N" loading stops: the open recordsets are closed and the cursor restored.
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
+        If rsB.State = ADODB.ObjectStateEnum.adStateOpen Then rsB.Close()
+        If rsDasommare.State = ADODB.ObjectStateEnum.adStateOpen Then rsDasommare.Close()
+        Cursor.Current = Cursors.Default
 
     End Sub
 

@@ -220,6 +220,7 @@ Public Class frmRiepilogoAnno
 
                 Rec.Close()
             Next
+            Base2018.Close()
         End If
     End Sub
 

@@ -73,6 +73,8 @@ Public NotInheritable Class frmStart
             Me.Enabled = True
             openfiledialogDatabase.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.CommonApplicationData)
             openfiledialogDatabase.ShowDialog()
+            ' Disabled again, so a click on the splash cannot start the program twice.
+            Me.Enabled = False
             ' A picked file always comes back as a full path, so the bare default name means the
             ' dialog was cancelled, and the program ends.
             If openfiledialogDatabase.FileName <> "Dati2019.mdb" Then

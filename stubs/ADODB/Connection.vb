@@ -26,6 +26,11 @@ Namespace ADODB
         adUseClient = 3
     End Enum
 
+    Public Enum ObjectStateEnum
+        adStateClosed = 0
+        adStateOpen = 1
+    End Enum
+
     Public Class Connection
         Public Property ConnectionString As String = ""
         Public Property CursorLocation As CursorLocationEnum = CursorLocationEnum.adUseServer
@@ -71,6 +76,12 @@ Namespace ADODB
             End Using
             Return Nothing
         End Function
+
+        Public ReadOnly Property State As ObjectStateEnum
+            Get
+                Return If(Db IsNot Nothing Or CartellaTesto IsNot Nothing, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
+            End Get
+        End Property
 
         Public Sub Close()
             If Db IsNot Nothing Then Db.Dispose()

@@ -186,6 +186,12 @@ Namespace ADODB
             Modifiche.Clear()
         End Sub
 
+        Public ReadOnly Property State As ObjectStateEnum
+            Get
+                Return If(Aperto, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
+            End Get
+        End Property
+
         Public Sub Close()
             If Not Aperto Then Throw New InvalidOperationException("Operazione non consentita se l'oggetto è chiuso.")
             Aperto = False

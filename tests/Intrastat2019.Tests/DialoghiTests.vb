@@ -147,6 +147,19 @@ Public Class DialoghiTests
         Assert.Equal({"1", "19", "05/03/19", "62020"}, {basModulo.Dato(1), basModulo.Dato(3), basModulo.Dato(10), basModulo.Dato(11)})
     End Sub
 
+    ' Annulla alla domanda "Salvare prima di uscire?" resta nella finestra del rigo.
+    <Fact> Public Sub AnnullaAllaDomandaDiSalvareRestaNellaFinestra()
+        Risposta = DialogResult.Cancel
+        For Each f As Form In {New frmINTRA1Bis, New frmINTRA1Ter, New frmINTRA1Quater, New frmINTRA1Quinquies, New frmINTRA2Bis, New frmINTRA2Ter, New frmINTRA2Quater, New frmINTRA2Quinquies}
+            Apri(f)
+            Messaggi.Clear()
+            C("cmdCancel").PerformClick()
+            Assert.Equal({"Salvare prima di uscire?"}, Messaggi)
+            Assert.Equal(DialogResult.None, f.DialogResult)
+            f.Dispose()
+        Next
+    End Sub
+
     <Fact> Public Sub QuinquiesCodiceServizioDiSeiCifreFinoAl2017()
         Apri(New frmINTRA1Quinquies)
         C("txtDato2").Text = "999999" : C("txtDato4").Text = "123" : C("txtDato5").Text = "1"

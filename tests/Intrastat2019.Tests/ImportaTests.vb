@@ -52,6 +52,23 @@ Public Class ImportaTests
         Predefinita("frmModello").Dispose()
     End Sub
 
+    ' Un importo oltre il Long porta alla gestione degli errori: chi sceglie di fermarsi ritrova la finestra usabile.
+    <Fact>
+    Public Sub ErroreFermatoRestituisceLaFinestra()
+        Dim f As Form = Apri()
+        Dim Csv As String = Path.Combine(Cartella, "elenco.csv")
+        File.WriteAllText(Csv, "1;DE;123456789;99999999999999999999;1;84713000;12;0;1000;E;3;DE;MI" & vbCrLf)
+        Membro(f, "optModello1").Checked = True
+        Membro(f, "chkIntestazioneSuPrimaRigaCSV").Checked = False
+        Using r As New RispostaDialoghi(Csv) With {.Risposta = DialogResult.No}
+            Membro(f, "cmdImporta").PerformClick()
+            Assert.EndsWith("Proseguire l'operazione?", r.Messaggi.Single)
+        End Using
+        Assert.True(f.Enabled And Not f.UseWaitCursor)
+        f.Close()
+        Predefinita("frmModello").Dispose()
+    End Sub
+
     <Fact>
     Public Sub GeneraFileDiEsempioScriveLIntestazioneDiOgniModello()
         Dim f As Form = Apri()
@@ -116,6 +133,8 @@ Friend Class RispostaDialoghi
     Private WithEvents Orologio As New Timer With {.Interval = 100}
     Private ReadOnly NomeFile As String
     Public ReadOnly Messaggi As New List(Of String)
+    ' Se impostata, la risposta data ai messaggi al posto del pulsante predefinito.
+    Public Risposta As DialogResult = DialogResult.None
 
     Public Sub New(Optional ByVal NomeFile As String = Nothing)
         Me.NomeFile = NomeFile
@@ -127,6 +146,10 @@ Friend Class RispostaDialoghi
             If f.InvokeRequired OrElse Not f.Modal OrElse f.AcceptButton Is Nothing Then Continue For
             Dim Testo As FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If Testo IsNot Nothing Then Messaggi.Add(Testo.GetValue(f))
+            If Testo IsNot Nothing AndAlso Risposta <> DialogResult.None Then
+                f.DialogResult = Risposta
+                Continue For
+            End If
             Dim Nome As ComboBox = f.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
             If Nome IsNot Nothing AndAlso NomeFile IsNot Nothing Then Nome.Text = NomeFile
             f.AcceptButton.PerformClick()

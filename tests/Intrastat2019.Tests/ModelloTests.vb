@@ -179,6 +179,19 @@ Public Class ModelloTests
         Assert.Equal("-1000", C("lblTot2").Text)
     End Sub
 
+    ' Un rigo Ter senza segno conta come positivo nel totale della dichiarazione riaperta.
+    <Fact> Public Sub TotaleTerRiapertoContaIRighiSenzaSegno()
+        Apri("C", Scheda:=2)
+        Inserisci(1000)
+        Inserisci(300, "-")
+        Comando("cmdSalva")
+        Dim ID As Long = C("lblID").Text
+        M.Dispose()
+        basModulo.Base.Execute("UPDATE M_INTRA_1_TER SET C07SEGNO=NULL WHERE C07SEGNO='+'")
+        Apri("C", ID)
+        Assert.Equal({"700", "700"}, {C("lblTerAmmontare").Text, C("lblTot2").Text})
+    End Sub
+
     <Fact> Public Sub SalvaERiapreLaStessaDichiarazione()
         Apri("C")
         For Scheda As Integer = 1 To 4
