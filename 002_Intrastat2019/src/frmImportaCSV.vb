@@ -192,9 +192,9 @@ Public Class frmImportaCSV
     End Sub
 
     Private Sub cmdImporta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImporta.Click
-        ' Any runtime error jumps to ErroreGestito. When GestioneERRORE returns "N" the sub ends
-        ' there. Any other answer resumes at the statement after the one that failed, so the
-        ' import carries on from that point.
+        ' Any runtime error jumps to ErroreGestito. When GestioneERRORE returns "N" the sub closes
+        ' the file, gives the form back and ends there. Any other answer resumes at the statement
+        ' after the one that failed, so the import carries on from that point.
         On Error GoTo ErroreGestito
 
         Dim FilePath As String

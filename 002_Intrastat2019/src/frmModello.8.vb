@@ -579,6 +579,7 @@ Partial Public Class frmModello
             End If
         End If
 
+Fine:
         ' Restores the cursor and form state set at the start, and hides the progress bar.
         Me.Cursor = Cursors.Default
         Me.Enabled = True
@@ -588,17 +589,13 @@ Partial Public Class frmModello
         Exit Sub
 
 errori:
-        ' GestioneERRORE decides how to go on. On "N" the method closes the open recordsets, gives
-        ' the form back as at the normal end and leaves. Any other answer resumes at the statement
-        ' after the one that failed, so the save carries on with the remaining steps.
+        ' GestioneERRORE decides how to go on. On "N" the method closes the open recordsets and
+        ' leaves through the normal end, which gives the form back. Any other answer resumes at the
+        ' statement after the one that failed, so the save carries on with the remaining steps.
         If GestioneERRORE(Err().Number, Err().Description, Me.Text & " Salva", False) = "N" Then
             If db.State = ObjectStateEnum.adStateOpen Then db.Close()
             If dbA.State = ObjectStateEnum.adStateOpen Then dbA.Close()
-            Me.Cursor = Cursors.Default
-            Me.Enabled = True
-            stbPanelLeftTempo.Visible = False
-            pgbTempo.Visible = False
-            Exit Sub
+            Resume Fine
         Else
             Resume Next
         End If

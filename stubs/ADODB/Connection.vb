@@ -79,7 +79,7 @@ Namespace ADODB
 
         Public ReadOnly Property State As ObjectStateEnum
             Get
-                Return If(Db IsNot Nothing Or CartellaTesto IsNot Nothing, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
+                Return If(Db IsNot Nothing OrElse CartellaTesto IsNot Nothing, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
             End Get
         End Property
 
