@@ -1,5 +1,5 @@
 -- Dati dell'esempio: una dichiarazione INTRA-1 di marzo 2019 (ID 1) con righe in ogni sezione.
--- Si carica dopo lo script del programma, 002_Intrastat2019/src/Intrastat2019.sql.
+-- Si carica dopo lo script del programma, Intrastat2019/src/Intrastat2019.sql.
 INSERT INTO M_INTRA_FRONTESPIZIO (ID, CodiceAna, RagioneSociale, Nome, PartitaIVASigla, PartitaIVA, Persona,
     DelegatoRagioneSociale, DelegatoPartitaIVA, TIPO, ANNO, PERIODICITA, PERIODO, CONTENUTOELENCHI, CASIPARTICOLARI,
     NRIGHE1, AMMONTARERIGHE1, NRIGHE2, AMMONTARERIGHE2, NRIGHE3, AMMONTARERIGHE3, NRIGHE4, AMMONTARERIGHE4, NRIFERIMENTO)
