@@ -13,7 +13,7 @@ Partial Public Class clsCreaModelli
     ''' only from the template check, so it is True even when no data was found and the message box
     ''' was shown.
     ''' </summary>
-    Public Function IniziaStampa(ByVal Path As String, ByVal Idc As String, ByVal ConnnessioneVista As String) As Boolean
+    Public Function IniziaStampa(ByVal Path As String, ByVal Idc As String, ByVal ConnessioneVista As String) As Boolean
         ' Each array holds the cells of one form page, counted from 1, and element 0 is never
         ' used. Cells 1-16 are the header, rows start at 17, and the last element is the page
         ' total. The upper bound must equal the last row's offset plus its field count; for
@@ -44,7 +44,7 @@ Partial Public Class clsCreaModelli
         IDs = Idc
         Call ChiediData()
 
-        Call ApriDataBase(ConnnessioneVista)
+        Call ApriDataBase(ConnessioneVista)
         Try
 
         ' When the template check fails, nothing is read or printed, but Base is still closed at

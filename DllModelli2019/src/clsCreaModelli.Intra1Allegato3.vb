@@ -24,14 +24,13 @@ Partial Public Class clsCreaModelli
         ' open fails before any text is placed.
         doc.Open(PathModelli & "\AllegatoIII.pdf", "")
 
-        Dim helvetica As Integer
-        ' The variable name does not match the face that is loaded, which is Lucida Console.
-        ' Being monospaced, it gives each value a width proportional to its character count,
-        ' which matters in the narrow boxes of the form.
-        helvetica = doc.AddFont("Lucida Console", False, False, False, False, 1)
+        Dim FontCode As Integer
+        ' Lucida Console is monospaced, so it gives each value a width proportional to its
+        ' character count, which matters in the narrow boxes of the form.
+        FontCode = doc.AddFont("Lucida Console", False, False, False, False, 1)
         ' This size stays in effect for every value below, because the font is never changed
         ' afterwards.
-        doc.UseFont(helvetica, 8)
+        doc.UseFont(FontCode, 8)
         ' Rotation applies to every later ShowTextAt call, so each value reads vertically. For
         ' this reason x picks the period column and y picks the field row. Columns sit about
         ' 26 points apart, for example 233, 260 and 286 for the three months.

@@ -1,7 +1,7 @@
 Partial Public Class clsCreaModelli
 
     Public Sub CreaIntra1Allegato4(ByVal Dato() As String)
-        Dim Cont As Integer
+        Dim FontCode As Integer
         Dim Doc As New PDFCreatorPilotLib.PDFDocument4
         ' Dato(17) is the first value of the first row. If it is missing or empty, no template is
         ' opened and nothing is saved.
@@ -18,9 +18,9 @@ Partial Public Class clsCreaModelli
         ' The template path is built from PathModelli, so PathModelli must be set before this
         ' call.
         Doc.Open(PathModelli & "\AllegatoIV-23febb.pdf", "")
-        Cont = Doc.AddFont("Lucida Console", False, False, False, False, PDFCreatorPilotLib.fontCharset.DEFAULT_CHARSET)
+        FontCode = Doc.AddFont("Lucida Console", False, False, False, False, PDFCreatorPilotLib.fontCharset.DEFAULT_CHARSET)
 
-        Doc.UseFont(Cont, 8)
+        Doc.UseFont(FontCode, 8)
         ' Text is drawn rotated 90 degrees. X moves from one row of the form to the next, and Y
         ' picks the column within a row.
         Doc.TextAngle = 90
@@ -54,12 +54,12 @@ Partial Public Class clsCreaModelli
         ' A value longer than 12 characters is printed at 7.5pt for this one cell only. Len of
         ' Nothing is 0, so a missing value keeps the 8pt size.
         If Len(Dato(21)) > 12 Then
-            Doc.UseFont(Cont, 7.5)
+            Doc.UseFont(FontCode, 7.5)
         End If
         Doc.ShowTextAt(233, 537, Dato(21))
         ' This restores 8pt, because the smaller size would otherwise carry over to every later
         ' cell.
-        Doc.UseFont(Cont, 8)
+        Doc.UseFont(FontCode, 8)
         Doc.ShowTextAt(233, 465, Dato(22))
         Doc.ShowTextAt(233, 380, Dato(23))
         Doc.ShowTextAt(233, 280, Dato(24))
@@ -71,10 +71,10 @@ Partial Public Class clsCreaModelli
         Doc.ShowTextAt(260, 731, Dato(29))
         Doc.ShowTextAt(260, 610, Dato(30))
         If Len(Dato(31)) > 12 Then
-            Doc.UseFont(Cont, 7.5)
+            Doc.UseFont(FontCode, 7.5)
         End If
         Doc.ShowTextAt(260, 537, Dato(31))
-        Doc.UseFont(Cont, 8)
+        Doc.UseFont(FontCode, 8)
         Doc.ShowTextAt(260, 465, Dato(32))
         Doc.ShowTextAt(260, 380, Dato(33))
         Doc.ShowTextAt(260, 280, Dato(34))
@@ -86,10 +86,10 @@ Partial Public Class clsCreaModelli
         Doc.ShowTextAt(286, 731, Dato(39))
         Doc.ShowTextAt(286, 610, Dato(40))
         If Len(Dato(41)) > 12 Then
-            Doc.UseFont(Cont, 7.5)
+            Doc.UseFont(FontCode, 7.5)
         End If
         Doc.ShowTextAt(286, 537, Dato(41))
-        Doc.UseFont(Cont, 8)
+        Doc.UseFont(FontCode, 8)
         Doc.ShowTextAt(286, 465, Dato(42))
         Doc.ShowTextAt(286, 380, Dato(43))
         Doc.ShowTextAt(286, 280, Dato(44))
@@ -101,10 +101,10 @@ Partial Public Class clsCreaModelli
         Doc.ShowTextAt(314, 731, Dato(49))
         Doc.ShowTextAt(314, 610, Dato(50))
         If Len(Dato(51)) > 12 Then
-            Doc.UseFont(Cont, 7.5)
+            Doc.UseFont(FontCode, 7.5)
         End If
         Doc.ShowTextAt(314, 537, Dato(51))
-        Doc.UseFont(Cont, 8)
+        Doc.UseFont(FontCode, 8)
         Doc.ShowTextAt(314, 465, Dato(52))
         Doc.ShowTextAt(314, 380, Dato(53))
         Doc.ShowTextAt(314, 280, Dato(54))
@@ -116,10 +116,10 @@ Partial Public Class clsCreaModelli
         Doc.ShowTextAt(337, 731, Dato(59))
         Doc.ShowTextAt(337, 610, Dato(60))
         If Len(Dato(61)) > 12 Then
-            Doc.UseFont(Cont, 7.5)
+            Doc.UseFont(FontCode, 7.5)
         End If
         Doc.ShowTextAt(337, 537, Dato(61))
-        Doc.UseFont(Cont, 8)
+        Doc.UseFont(FontCode, 8)
         Doc.ShowTextAt(337, 465, Dato(62))
         Doc.ShowTextAt(337, 380, Dato(63))
         Doc.ShowTextAt(337, 280, Dato(64))
@@ -131,10 +131,10 @@ Partial Public Class clsCreaModelli
         Doc.ShowTextAt(365, 731, Dato(69))
         Doc.ShowTextAt(365, 610, Dato(70))
         If Len(Dato(71)) > 12 Then
-            Doc.UseFont(Cont, 7.5)
+            Doc.UseFont(FontCode, 7.5)
         End If
         Doc.ShowTextAt(365, 537, Dato(71))
-        Doc.UseFont(Cont, 8)
+        Doc.UseFont(FontCode, 8)
         Doc.ShowTextAt(365, 465, Dato(72))
         Doc.ShowTextAt(365, 380, Dato(73))
         Doc.ShowTextAt(365, 280, Dato(74))
@@ -146,10 +146,10 @@ Partial Public Class clsCreaModelli
         Doc.ShowTextAt(390, 731, Dato(79))
         Doc.ShowTextAt(390, 610, Dato(80))
         If Len(Dato(81)) > 12 Then
-            Doc.UseFont(Cont, 7.5)
+            Doc.UseFont(FontCode, 7.5)
         End If
         Doc.ShowTextAt(390, 537, Dato(81))
-        Doc.UseFont(Cont, 8)
+        Doc.UseFont(FontCode, 8)
         Doc.ShowTextAt(390, 465, Dato(82))
         Doc.ShowTextAt(390, 380, Dato(83))
         Doc.ShowTextAt(390, 280, Dato(84))
@@ -161,10 +161,10 @@ Partial Public Class clsCreaModelli
         Doc.ShowTextAt(416, 731, Dato(89))
         Doc.ShowTextAt(416, 610, Dato(90))
         If Len(Dato(91)) > 12 Then
-            Doc.UseFont(Cont, 7.5)
+            Doc.UseFont(FontCode, 7.5)
         End If
         Doc.ShowTextAt(416, 537, Dato(91))
-        Doc.UseFont(Cont, 8)
+        Doc.UseFont(FontCode, 8)
         Doc.ShowTextAt(416, 465, Dato(92))
         Doc.ShowTextAt(416, 380, Dato(93))
         Doc.ShowTextAt(416, 280, Dato(94))
@@ -176,10 +176,10 @@ Partial Public Class clsCreaModelli
         Doc.ShowTextAt(442, 731, Dato(99))
         Doc.ShowTextAt(442, 610, Dato(100))
         If Len(Dato(101)) > 12 Then
-            Doc.UseFont(Cont, 7.5)
+            Doc.UseFont(FontCode, 7.5)
         End If
         Doc.ShowTextAt(442, 537, Dato(101))
-        Doc.UseFont(Cont, 8)
+        Doc.UseFont(FontCode, 8)
         Doc.ShowTextAt(442, 465, Dato(102))
         Doc.ShowTextAt(442, 380, Dato(103))
         Doc.ShowTextAt(442, 280, Dato(104))
@@ -191,10 +191,10 @@ Partial Public Class clsCreaModelli
         Doc.ShowTextAt(468, 731, Dato(109))
         Doc.ShowTextAt(468, 610, Dato(110))
         If Len(Dato(111)) > 12 Then
-            Doc.UseFont(Cont, 7.5)
+            Doc.UseFont(FontCode, 7.5)
         End If
         Doc.ShowTextAt(468, 537, Dato(111))
-        Doc.UseFont(Cont, 8)
+        Doc.UseFont(FontCode, 8)
         Doc.ShowTextAt(468, 465, Dato(112))
         Doc.ShowTextAt(468, 380, Dato(113))
         Doc.ShowTextAt(468, 280, Dato(114))

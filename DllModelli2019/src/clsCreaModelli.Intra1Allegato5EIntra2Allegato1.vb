@@ -8,7 +8,7 @@ Partial Public Class clsCreaModelli
     ''' opened and no file is saved.
     ''' </summary>
     Public Sub CreaIntra1Allegato5(Dato() As String)
-        Dim i As Integer
+        Dim FontCode As Integer
 
         Dim clsPdf As New PDFDocument4
 
@@ -26,10 +26,10 @@ Partial Public Class clsCreaModelli
                 With clsPdf
                     'FON8
 
-                    i = clsPdf.AddFont("Lucida Console", False, False, False, False, PDFCreatorPilotLib.fontCharset.DEFAULT_CHARSET)
-                    ' i keeps the font handle so later lines can switch the same face between 8
+                    FontCode = clsPdf.AddFont("Lucida Console", False, False, False, False, PDFCreatorPilotLib.fontCharset.DEFAULT_CHARSET)
+                    ' FontCode keeps the font handle so later lines can switch the same face between 8
                     ' and 6.5 points.
-                    clsPdf.UseFont(i, 8)
+                    clsPdf.UseFont(FontCode, 8)
 
                     ' Set once and never reset, so every field on this page is drawn rotated by 90
                     ' degrees. Each column below keeps one x, and its entries step down in y.
@@ -68,12 +68,12 @@ Partial Public Class clsCreaModelli
                     ' longer than 12 characters. Len of Nothing is 0, so a missing entry stays at
                     ' 8.
                     If Len(Dato(25)) > 12 Then
-                        clsPdf.UseFont(i, 6.5)
+                        clsPdf.UseFont(FontCode, 6.5)
                     End If
                     clsPdf.ShowTextAt(233, 380, Dato(25))
                     ' The font has to go back to 8 right after the narrow field. Otherwise every
                     ' later entry in this column and the following ones would print at 6.5.
-                    clsPdf.UseFont(i, 8)
+                    clsPdf.UseFont(FontCode, 8)
                     clsPdf.ShowTextAt(233, 318, Dato(26))
                     clsPdf.ShowTextAt(233, 250, Dato(27))
                     clsPdf.ShowTextAt(233, 180, Dato(28))
@@ -92,10 +92,10 @@ Partial Public Class clsCreaModelli
                     ' Same layout as column 1: all ten columns use the same y values, and x steps
                     ' by 23 to 28 points from one column to the next.
                     If Len(Dato(39)) > 12 Then
-                        clsPdf.UseFont(i, 6.5)
+                        clsPdf.UseFont(FontCode, 6.5)
                     End If
                     clsPdf.ShowTextAt(260, 380, Dato(39))
-                    clsPdf.UseFont(i, 8)
+                    clsPdf.UseFont(FontCode, 8)
                     clsPdf.ShowTextAt(260, 318, Dato(40))
                     clsPdf.ShowTextAt(260, 250, Dato(41))
                     clsPdf.ShowTextAt(260, 180, Dato(42))
@@ -112,10 +112,10 @@ Partial Public Class clsCreaModelli
                     clsPdf.ShowTextAt(286, 537, Dato(51))
                     clsPdf.ShowTextAt(286, 453, Dato(52))
                     If Len(Dato(53)) > 12 Then
-                        clsPdf.UseFont(i, 6.5)
+                        clsPdf.UseFont(FontCode, 6.5)
                     End If
                     clsPdf.ShowTextAt(286, 380, Dato(53))
-                    clsPdf.UseFont(i, 8)
+                    clsPdf.UseFont(FontCode, 8)
                     clsPdf.ShowTextAt(286, 318, Dato(54))
                     clsPdf.ShowTextAt(286, 250, Dato(55))
                     clsPdf.ShowTextAt(286, 180, Dato(56))
@@ -133,10 +133,10 @@ Partial Public Class clsCreaModelli
                     clsPdf.ShowTextAt(314, 453, Dato(66))
 
                     If Len(Dato(67)) > 12 Then
-                        clsPdf.UseFont(i, 6.5)
+                        clsPdf.UseFont(FontCode, 6.5)
                     End If
                     clsPdf.ShowTextAt(314, 380, Dato(67))
-                    clsPdf.UseFont(i, 8)
+                    clsPdf.UseFont(FontCode, 8)
                     clsPdf.ShowTextAt(314, 318, Dato(68))
                     clsPdf.ShowTextAt(314, 250, Dato(69))
                     clsPdf.ShowTextAt(314, 180, Dato(70))
@@ -153,10 +153,10 @@ Partial Public Class clsCreaModelli
                     clsPdf.ShowTextAt(337, 537, Dato(79))
                     clsPdf.ShowTextAt(337, 453, Dato(80))
                     If Len(Dato(81)) > 12 Then
-                        clsPdf.UseFont(i, 6.5)
+                        clsPdf.UseFont(FontCode, 6.5)
                     End If
                     clsPdf.ShowTextAt(337, 380, Dato(81))
-                    clsPdf.UseFont(i, 8)
+                    clsPdf.UseFont(FontCode, 8)
                     clsPdf.ShowTextAt(337, 318, Dato(82))
                     clsPdf.ShowTextAt(337, 250, Dato(83))
                     clsPdf.ShowTextAt(337, 180, Dato(84))
@@ -173,10 +173,10 @@ Partial Public Class clsCreaModelli
                     clsPdf.ShowTextAt(365, 537, Dato(93))
                     clsPdf.ShowTextAt(365, 453, Dato(94))
                     If Len(Dato(95)) > 12 Then
-                        clsPdf.UseFont(i, 6.5)
+                        clsPdf.UseFont(FontCode, 6.5)
                     End If
                     clsPdf.ShowTextAt(365, 380, Dato(95))
-                    clsPdf.UseFont(i, 8)
+                    clsPdf.UseFont(FontCode, 8)
                     clsPdf.ShowTextAt(365, 318, Dato(96))
                     clsPdf.ShowTextAt(365, 250, Dato(97))
                     clsPdf.ShowTextAt(365, 180, Dato(98))
@@ -193,10 +193,10 @@ Partial Public Class clsCreaModelli
                     clsPdf.ShowTextAt(390, 537, Dato(107))
                     clsPdf.ShowTextAt(390, 453, Dato(108))
                     If Len(Dato(109)) > 12 Then
-                        clsPdf.UseFont(i, 6.5)
+                        clsPdf.UseFont(FontCode, 6.5)
                     End If
                     clsPdf.ShowTextAt(390, 380, Dato(109))
-                    clsPdf.UseFont(i, 8)
+                    clsPdf.UseFont(FontCode, 8)
                     clsPdf.ShowTextAt(390, 318, Dato(110))
                     clsPdf.ShowTextAt(390, 250, Dato(111))
                     clsPdf.ShowTextAt(390, 180, Dato(112))
@@ -213,11 +213,11 @@ Partial Public Class clsCreaModelli
                     clsPdf.ShowTextAt(416, 537, Dato(121))
                     clsPdf.ShowTextAt(416, 453, Dato(122))
                     If Len(Dato(123)) > 12 Then
-                        clsPdf.UseFont(i, 6.5)
+                        clsPdf.UseFont(FontCode, 6.5)
                     End If
 
                     clsPdf.ShowTextAt(416, 380, Dato(123))
-                    clsPdf.UseFont(i, 8)
+                    clsPdf.UseFont(FontCode, 8)
                     clsPdf.ShowTextAt(416, 318, Dato(124))
                     clsPdf.ShowTextAt(416, 250, Dato(125))
                     clsPdf.ShowTextAt(416, 180, Dato(126))
@@ -234,10 +234,10 @@ Partial Public Class clsCreaModelli
                     clsPdf.ShowTextAt(442, 537, Dato(135))
                     clsPdf.ShowTextAt(442, 453, Dato(136))
                     If Len(Dato(137)) > 12 Then
-                        clsPdf.UseFont(i, 6.5)
+                        clsPdf.UseFont(FontCode, 6.5)
                     End If
                     clsPdf.ShowTextAt(442, 380, Dato(137))
-                    clsPdf.UseFont(i, 8)
+                    clsPdf.UseFont(FontCode, 8)
                     clsPdf.ShowTextAt(442, 318, Dato(138))
                     clsPdf.ShowTextAt(442, 250, Dato(139))
                     clsPdf.ShowTextAt(442, 180, Dato(140))
@@ -255,10 +255,10 @@ Partial Public Class clsCreaModelli
                     clsPdf.ShowTextAt(468, 453, Dato(150))
 
                     If Len(Dato(151)) > 12 Then
-                        clsPdf.UseFont(i, 6.5)
+                        clsPdf.UseFont(FontCode, 6.5)
                     End If
                     clsPdf.ShowTextAt(468, 380, Dato(151))
-                    clsPdf.UseFont(i, 8)
+                    clsPdf.UseFont(FontCode, 8)
                     clsPdf.ShowTextAt(468, 318, Dato(152))
                     clsPdf.ShowTextAt(468, 250, Dato(153))
                     clsPdf.ShowTextAt(468, 180, Dato(154))
@@ -282,7 +282,7 @@ Partial Public Class clsCreaModelli
     ''' produce a file.
     ''' </summary>
     Public Sub CreaIntra2Allegato1(Dato() As String)
-        Dim FA As Integer
+        Dim FontCode As Integer
 
         Dim clsPdf As New PDFDocument4
 
@@ -310,10 +310,10 @@ Partial Public Class clsCreaModelli
         With clsPdf
             'FON8 FONSTE
 
-            FA = clsPdf.AddFont("Lucida Console", False, False, False, False, PDFCreatorPilotLib.fontCharset.DEFAULT_CHARSET)
+            FontCode = clsPdf.AddFont("Lucida Console", False, False, False, False, PDFCreatorPilotLib.fontCharset.DEFAULT_CHARSET)
             ' Unlike CreaIntra1Allegato5, no TextAngle is set here, so these fields are not given
             ' the 90 degree rotation.
-            clsPdf.UseFont(FA, 8)
+            clsPdf.UseFont(FontCode, 8)
 
             ' Dato(3)/Dato(4) and Dato(6)/Dato(7) share x = 256 and x = 273 on rows y = 135 and y
             ' = 167. These are the two fields tested at the top.

@@ -6,7 +6,7 @@ Partial Public Class clsCreaModelli
         ' Dato must have at least 168 elements, because the highest index read is 167. Dato(0) is
         ' never read.
         Dim PdfDoc As New PDFCreatorPilotLib.PDFDocument4
-        Dim Font As Integer
+        Dim FontCode As Integer
         ' Dato(17) is the first value of the first detail row. When it is Nothing or empty, the
         ' method returns before the template is opened, and no file is saved.
         If Dato(17) Is Nothing Then
@@ -22,8 +22,8 @@ Partial Public Class clsCreaModelli
         With PdfDoc
             .SetLicenseData("Example Licensee", "YOUR-LICENSE-KEY")
             .Open(PathModelli & "\AllegatoVII.pdf")
-            Font = .AddFont("Lucida Console")
-            .UseFont(Font, 8)
+            FontCode = .AddFont("Lucida Console")
+            .UseFont(FontCode, 8)
             ' With the text turned 90 degrees, x picks the printed row and y the position along
             ' it. The angle must be set before the first ShowTextAt, because every coordinate
             ' below assumes it.
@@ -60,14 +60,14 @@ Partial Public Class clsCreaModelli
             ' than 413, so it has more room in its cell. The same switch repeats for the eighth
             ' value of every row: Dato(39), Dato(54) and so on, up to Dato(159).
             If Len(Dato(24)) > 12 Then
-                .UseFont(Font, 7)
+                .UseFont(FontCode, 7)
                 .ShowTextAt(233, 388, Dato(24))
             Else
                 .ShowTextAt(233, 413, Dato(24))
             End If
             ' Size 8 is restored after either branch. Without it, a long code would leave the rest
             ' of the row, and the rows after it, at size 7.
-            .UseFont(Font, 8)
+            .UseFont(FontCode, 8)
             .ShowTextAt(233, 340, Dato(25))
             .ShowTextAt(233, 270, Dato(26))
             .ShowTextAt(233, 181, Dato(27))
@@ -85,12 +85,12 @@ Partial Public Class clsCreaModelli
             .ShowTextAt(260, 485, Dato(37))
             .ShowTextAt(260, 445, Dato(38))
             If Len(Dato(39)) > 12 Then
-                .UseFont(Font, 7)
+                .UseFont(FontCode, 7)
                 .ShowTextAt(260, 388, Dato(39))
             Else
                 .ShowTextAt(260, 413, Dato(39))
             End If
-            .UseFont(Font, 8)
+            .UseFont(FontCode, 8)
             .ShowTextAt(260, 340, Dato(40))
             .ShowTextAt(260, 270, Dato(41))
             .ShowTextAt(260, 181, Dato(42))
@@ -108,12 +108,12 @@ Partial Public Class clsCreaModelli
             .ShowTextAt(286, 485, Dato(52))
             .ShowTextAt(286, 445, Dato(53))
             If Len(Dato(54)) > 12 Then
-                .UseFont(Font, 7)
+                .UseFont(FontCode, 7)
                 .ShowTextAt(286, 388, Dato(54))
             Else
                 .ShowTextAt(286, 413, Dato(54))
             End If
-            .UseFont(Font, 8)
+            .UseFont(FontCode, 8)
             .ShowTextAt(286, 340, Dato(55))
             .ShowTextAt(286, 270, Dato(56))
             .ShowTextAt(286, 181, Dato(57))
@@ -130,12 +130,12 @@ Partial Public Class clsCreaModelli
             .ShowTextAt(314, 485, Dato(67))
             .ShowTextAt(314, 445, Dato(68))
             If Len(Dato(69)) > 12 Then
-                .UseFont(Font, 7)
+                .UseFont(FontCode, 7)
                 .ShowTextAt(314, 388, Dato(69))
             Else
                 .ShowTextAt(314, 413, Dato(69))
             End If
-            .UseFont(Font, 8)
+            .UseFont(FontCode, 8)
             .ShowTextAt(314, 340, Dato(70))
             .ShowTextAt(314, 270, Dato(71))
             .ShowTextAt(314, 181, Dato(72))
@@ -152,12 +152,12 @@ Partial Public Class clsCreaModelli
             .ShowTextAt(337, 485, Dato(82))
             .ShowTextAt(337, 445, Dato(83))
             If Len(Dato(84)) > 12 Then
-                .UseFont(Font, 7)
+                .UseFont(FontCode, 7)
                 .ShowTextAt(337, 388, Dato(84))
             Else
                 .ShowTextAt(337, 413, Dato(84))
             End If
-            .UseFont(Font, 8)
+            .UseFont(FontCode, 8)
             .ShowTextAt(337, 340, Dato(85))
             .ShowTextAt(337, 270, Dato(86))
             .ShowTextAt(337, 181, Dato(87))
@@ -174,12 +174,12 @@ Partial Public Class clsCreaModelli
             .ShowTextAt(365, 485, Dato(97))
             .ShowTextAt(365, 445, Dato(98))
             If Len(Dato(99)) > 12 Then
-                .UseFont(Font, 7)
+                .UseFont(FontCode, 7)
                 .ShowTextAt(365, 388, Dato(99))
             Else
                 .ShowTextAt(365, 413, Dato(99))
             End If
-            .UseFont(Font, 8)
+            .UseFont(FontCode, 8)
             .ShowTextAt(365, 340, Dato(100))
             .ShowTextAt(365, 270, Dato(101))
             .ShowTextAt(365, 181, Dato(102))
@@ -196,12 +196,12 @@ Partial Public Class clsCreaModelli
             .ShowTextAt(390, 485, Dato(112))
             .ShowTextAt(390, 445, Dato(113))
             If Len(Dato(114)) > 12 Then
-                .UseFont(Font, 7)
+                .UseFont(FontCode, 7)
                 .ShowTextAt(390, 388, Dato(114))
             Else
                 .ShowTextAt(390, 413, Dato(114))
             End If
-            .UseFont(Font, 8)
+            .UseFont(FontCode, 8)
             .ShowTextAt(390, 340, Dato(115))
             .ShowTextAt(390, 270, Dato(116))
             .ShowTextAt(390, 181, Dato(117))
@@ -218,12 +218,12 @@ Partial Public Class clsCreaModelli
             .ShowTextAt(416, 485, Dato(127))
             .ShowTextAt(416, 445, Dato(128))
             If Len(Dato(129)) > 12 Then
-                .UseFont(Font, 7)
+                .UseFont(FontCode, 7)
                 .ShowTextAt(416, 388, Dato(129))
             Else
                 .ShowTextAt(416, 413, Dato(129))
             End If
-            .UseFont(Font, 8)
+            .UseFont(FontCode, 8)
             .ShowTextAt(416, 340, Dato(130))
             .ShowTextAt(416, 270, Dato(131))
             .ShowTextAt(416, 181, Dato(132))
@@ -240,12 +240,12 @@ Partial Public Class clsCreaModelli
             .ShowTextAt(442, 485, Dato(142))
             .ShowTextAt(442, 445, Dato(143))
             If Len(Dato(144)) > 12 Then
-                .UseFont(Font, 7)
+                .UseFont(FontCode, 7)
                 .ShowTextAt(442, 388, Dato(144))
             Else
                 .ShowTextAt(442, 413, Dato(144))
             End If
-            .UseFont(Font, 8)
+            .UseFont(FontCode, 8)
             .ShowTextAt(442, 340, Dato(145))
             .ShowTextAt(442, 270, Dato(146))
             .ShowTextAt(442, 181, Dato(147))
@@ -262,12 +262,12 @@ Partial Public Class clsCreaModelli
             .ShowTextAt(468, 485, Dato(157))
             .ShowTextAt(468, 445, Dato(158))
             If Len(Dato(159)) > 12 Then
-                .UseFont(Font, 7)
+                .UseFont(FontCode, 7)
                 .ShowTextAt(468, 388, Dato(159))
             Else
                 .ShowTextAt(468, 413, Dato(159))
             End If
-            .UseFont(Font, 8)
+            .UseFont(FontCode, 8)
             .ShowTextAt(468, 340, Dato(160))
             .ShowTextAt(468, 270, Dato(161))
             .ShowTextAt(468, 181, Dato(162))

@@ -10,7 +10,7 @@ Partial Public Class clsCreaModelli
     Public Sub CreaIntra2Allegato3(Dato() As String)
 
         Dim doc As New PDFDocument4
-        Dim a As Integer
+        Dim FontCode As Integer
 
 
         ' An empty first table cell means no annex is produced: the template is never opened and
@@ -31,8 +31,8 @@ Partial Public Class clsCreaModelli
 
         ' AddFont returns the index that UseFont expects; every value below is written in this
         ' font at size 8.
-        a = doc.AddFont("Lucida Console")
-        doc.UseFont(a, 8)
+        FontCode = doc.AddFont("Lucida Console")
+        doc.UseFont(FontCode, 8)
 
 
         ' Every later ShowTextAt is rotated, so x selects a row and y moves along it. Header

@@ -318,7 +318,7 @@ Partial Public Class clsCreaModelli
         Dim Fp As String = ""
 
         Dim Item As New ListViewItem
-        Dim Descrizione As New ListViewItem.ListViewSubItem
+        Dim Numero As New ListViewItem.ListViewSubItem
 
         Try
             ' The file name is the current time with separators stripped, so its digits follow the
@@ -350,9 +350,9 @@ Partial Public Class clsCreaModelli
             Item.Text = Fp
             ' The list count is read before this item is added, so the first entry is labelled
             ' "000", the second "001", and so on. Past 999 the label grows to four digits.
-            Descrizione.Text = (Format(FrmL.lstvLista.Items.Count, "000"))
+            Numero.Text = (Format(FrmL.lstvLista.Items.Count, "000"))
 
-            Item.SubItems.Add(Descrizione)
+            Item.SubItems.Add(Numero)
             FrmL.lstvLista.Items.Add(Item)
 
             ' This runs on the calling thread, so the form stays unresponsive until the file

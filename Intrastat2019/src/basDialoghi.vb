@@ -66,7 +66,7 @@ Module basDialoghi
     ''' Ricerca con frmRicerca: il codice scelto va in Campo e il fuoco passa a Seguente.
     ''' </summary>
     Friend Sub CercaCodice(ByVal Tabella As String, ByVal Campo As Object, ByVal Seguente As Control)
-        frmRicerca.CortruisciRicerca(Tabella, "")
+        frmRicerca.CostruisciRicerca(Tabella, "")
         frmRicerca.ShowDialog()
         If RisultatoRicerca <> "" Then
             If TypeOf Campo Is Janus.Windows.GridEX.EditControls.NumericEditBox Then Campo.Value = RisultatoRicerca Else Campo.Text = RisultatoRicerca
@@ -80,7 +80,7 @@ Module basDialoghi
     ''' Ricerca nell'anagrafica clienti/fornitori: True se è stato scelto un rigo (stato e codice IVA).
     ''' </summary>
     Friend Function CercaCliFor(ByVal Stato As TextBox, ByVal CodiceIVA As TextBox) As Boolean
-        frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+        frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
         frmRicerca.ShowDialog()
         If RisultatoRicerca = "" Then
             CodiceIVA.Focus()

@@ -9,7 +9,7 @@ Partial Module basModulo
 
     Public Base As New ADODB.Connection
     ' Percorso del file dati e stringa di connessione (passata anche alla stampa dei modelli).
-    Public CartellaDtb As String = ""
+    Public PercorsoDtb As String = ""
     Public ConnessioneVista As String = ""
     ' CodiceAna dell'azienda corrente ("" per una nuova azienda).
     Public CodAnaAzienda As String = ""

@@ -260,7 +260,7 @@ Errori:
                             Me.Close()
                             MyBase.Dispose()
                         Else
-                            frmRicerca.CortruisciRicerca("Modelli", "C")
+                            frmRicerca.CostruisciRicerca("Modelli", "C")
                             frmRicerca.ShowDialog()
                             ' An empty search result opens a new model only when InserisciNuovo is
                             ' set. Otherwise the user stays on this form.
@@ -295,7 +295,7 @@ Errori:
                             Me.Close()
                             MyBase.Dispose()
                         Else
-                            frmRicerca.CortruisciRicerca("Modelli", "A")
+                            frmRicerca.CostruisciRicerca("Modelli", "A")
                             frmRicerca.ShowDialog()
                             If RisultatoRicerca <> "" Then
                                 frmModello.CostruisciModello(RisultatoRicerca1)
@@ -505,7 +505,7 @@ Errori:
         ' Dispatch by Name. cmdHelp1 looks up a delegate, and cmdHelp2 looks up a customs section.
         Select Case CType(sender, Button).Name
             Case "cmdHelp1"
-                frmRicerca.CortruisciRicerca("Delegato", "")
+                frmRicerca.CostruisciRicerca("Delegato", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDelegatoPartitaIVA.Text = RisultatoRicerca
@@ -518,7 +518,7 @@ Errori:
                 End If
 
             Case "cmdHelp2"
-                frmRicerca.CortruisciRicerca("SEZIONI_DOGANALI", "")
+                frmRicerca.CostruisciRicerca("SEZIONI_DOGANALI", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtSezioneDoganale.Text = RisultatoRicerca

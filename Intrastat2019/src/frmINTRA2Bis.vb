@@ -132,7 +132,7 @@ Public Class frmINTRA2Bis
         ' lookup without any compile error.
         Select Case CType(sender, Button).Name
             Case "cmdHelp2"
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato2.Text = RisultatoRicerca
@@ -141,7 +141,7 @@ Public Class frmINTRA2Bis
                     txtDato2.Focus()
                 End If
             Case "cmdHelp14"
-                frmRicerca.CortruisciRicerca("PAESI_INTERNAZIONALI", "")
+                frmRicerca.CostruisciRicerca("PAESI_INTERNAZIONALI", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato14.Text = RisultatoRicerca
@@ -150,7 +150,7 @@ Public Class frmINTRA2Bis
                     txtDato15.Focus()
                 End If
             Case "cmdHelp13"
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato13.Text = RisultatoRicerca
@@ -159,14 +159,14 @@ Public Class frmINTRA2Bis
                     txtDato13.Focus()
                 End If
             Case "cmdHelp15"
-                frmRicerca.CortruisciRicerca("PROVINCE", "")
+                frmRicerca.CostruisciRicerca("PROVINCE", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato15.Text = RisultatoRicerca
                 End If
                 txtDato15.Focus()
             Case "cmdHelp3"
-                frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+                frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato2.Text = RisultatoRicerca
@@ -181,7 +181,7 @@ Public Class frmINTRA2Bis
                     txtDato3.Focus()
                 End If
             Case "cmdHelp6"
-                frmRicerca.CortruisciRicerca("NATURA_TRANS", "")
+                frmRicerca.CostruisciRicerca("NATURA_TRANS", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato6.Text = RisultatoRicerca
@@ -190,7 +190,7 @@ Public Class frmINTRA2Bis
                     txtDato6.Focus()
                 End If
             Case "cmdHelp7"
-                frmRicerca.CortruisciRicerca("NOMENCLATURA_COMBINATA", "")
+                frmRicerca.CostruisciRicerca("NOMENCLATURA_COMBINATA", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato7.Text = RisultatoRicerca
@@ -199,7 +199,7 @@ Public Class frmINTRA2Bis
                     txtDato7.Focus()
                 End If
             Case "cmdHelp11"
-                frmRicerca.CortruisciRicerca("COND_CONS", "")
+                frmRicerca.CostruisciRicerca("COND_CONS", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato11.Text = RisultatoRicerca
@@ -208,7 +208,7 @@ Public Class frmINTRA2Bis
                     txtDato11.Focus()
                 End If
             Case "cmdHelp12"
-                frmRicerca.CortruisciRicerca("MODO_TRASP", "")
+                frmRicerca.CostruisciRicerca("MODO_TRASP", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     ' The search returns a string, which is assigned to the numeric Value of the

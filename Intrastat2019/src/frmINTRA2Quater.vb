@@ -139,7 +139,7 @@ Public Class frmINTRA2Quater
 
         Select Case Nome
             Case "cmdHelp2"
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
                 ' An empty result means nothing was chosen, and focus goes back to the field.
                 If RisultatoRicerca <> "" Then
@@ -151,7 +151,7 @@ Public Class frmINTRA2Quater
             Case "cmdHelp3"
                 ' This search fills both the state (RisultatoRicerca) and the VAT code
                 ' (RisultatoRicerca1), then looks up the name.
-                frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+                frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato2.Text = RisultatoRicerca
@@ -162,7 +162,7 @@ Public Class frmINTRA2Quater
                     txtDato3.Focus()
                 End If
             Case "cmdHelp8"
-                frmRicerca.CortruisciRicerca("CODICE_SERVIZIO", "")
+                frmRicerca.CostruisciRicerca("CODICE_SERVIZIO", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato8.Text = RisultatoRicerca
@@ -171,7 +171,7 @@ Public Class frmINTRA2Quater
                     txtDato8.Focus()
                 End If
             Case "cmdHelp11"
-                frmRicerca.CortruisciRicerca("PAESI_INTERNAZIONALI", "")
+                frmRicerca.CostruisciRicerca("PAESI_INTERNAZIONALI", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato11.Text = RisultatoRicerca

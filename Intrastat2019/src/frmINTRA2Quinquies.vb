@@ -113,7 +113,7 @@ Public Class frmINTRA2Quinquies
         CB = sender
         Select Case CB.Name
             Case "cmdHelp2"
-                frmRicerca.CortruisciRicerca("SEZIONI_DOGANALI", "")
+                frmRicerca.CostruisciRicerca("SEZIONI_DOGANALI", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato2.Text = RisultatoRicerca
@@ -122,7 +122,7 @@ Public Class frmINTRA2Quinquies
                     txtDato2.Focus()
                 End If
             Case "cmdHelp6"
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato6.Text = RisultatoRicerca
@@ -131,7 +131,7 @@ Public Class frmINTRA2Quinquies
                     txtDato6.Focus()
                 End If
             Case "cmdHelp7"
-                frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+                frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     ' The supplier lookup returns two values: RisultatoRicerca is the state code
@@ -144,7 +144,7 @@ Public Class frmINTRA2Quinquies
                     txtDato7.Focus()
                 End If
             Case "cmdHelp12"
-                frmRicerca.CortruisciRicerca("CODICE_SERVIZIO", "")
+                frmRicerca.CostruisciRicerca("CODICE_SERVIZIO", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato12.Text = RisultatoRicerca
@@ -153,7 +153,7 @@ Public Class frmINTRA2Quinquies
                     txtDato12.Focus()
                 End If
             Case "cmdHelp15"
-                frmRicerca.CortruisciRicerca("PAESI_INTERNAZIONALI", "")
+                frmRicerca.CostruisciRicerca("PAESI_INTERNAZIONALI", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato15.Text = RisultatoRicerca
@@ -170,7 +170,7 @@ Public Class frmINTRA2Quinquies
         ' unless a check had already set it False.
         On Error GoTo ERR_ControllaDati
         Dim Rec As New Recordset
-        Dim UEError As Boolean = False
+        Dim Valido As Boolean = False
 
         ControllaDati = True
 
@@ -200,43 +200,43 @@ Public Class frmINTRA2Quinquies
         Rec.Close()
 
         '3. Controllo Anno
-        UEError = False
+        Valido = False
         ' Only "09" through "19" are accepted, the same values as the combo items. Extending the
         ' combo list requires extending these checks.
         If cmbDato3.Text = "09" Then
-            UEError = True
+            Valido = True
         End If
         If cmbDato3.Text = "10" Then
-            UEError = True
+            Valido = True
         End If
         If cmbDato3.Text = "11" Then
-            UEError = True
+            Valido = True
         End If
         If cmbDato3.Text = "12" Then
-            UEError = True
+            Valido = True
         End If
         If cmbDato3.Text = "13" Then
-            UEError = True
+            Valido = True
         End If
         If cmbDato3.Text = "14" Then
-            UEError = True
+            Valido = True
         End If
         If cmbDato3.Text = "15" Then
-            UEError = True
+            Valido = True
         End If
         If cmbDato3.Text = "16" Then
-            UEError = True
+            Valido = True
         End If
         If cmbDato3.Text = "17" Then
-            UEError = True
+            Valido = True
         End If
         If cmbDato3.Text = "18" Then
-            UEError = True
+            Valido = True
         End If
         If cmbDato3.Text = "19" Then
-            UEError = True
+            Valido = True
         End If
-        If Not UEError Then
+        If Not Valido Then
             MsgBox("Campo 'Anno' non valido.", MsgBoxStyle.Exclamation, "Controllo")
             cmbDato3.Focus()
             ControllaDati = False
@@ -325,16 +325,16 @@ Public Class frmINTRA2Quinquies
             End If
 
             '18. Controllo Modalità di erogazione
-            UEError = False
+            Valido = False
             ' These strings must match the designer items of cmbDato13 exactly. The same applies
             ' to cmbDato14 below.
             If cmbDato13.Text = "I - Istantanea" Then
-                UEError = True
+                Valido = True
             End If
             If cmbDato13.Text = "R - A più riprese" Then
-                UEError = True
+                Valido = True
             End If
-            If Not UEError Then
+            If Not Valido Then
                 MsgBox("Campo 'Modalità di erogazione' non valido.", MsgBoxStyle.Exclamation, "Controllo")
                 cmbDato13.Focus()
                 ControllaDati = False
@@ -342,17 +342,17 @@ Public Class frmINTRA2Quinquies
             End If
 
             '19. Controllo Modalità di incasso
-            UEError = False
+            Valido = False
             If cmbDato14.Text = "A - Accredito" Then
-                UEError = True
+                Valido = True
             End If
             If cmbDato14.Text = "B - Bonifico" Then
-                UEError = True
+                Valido = True
             End If
             If cmbDato14.Text = "X - Altro" Then
-                UEError = True
+                Valido = True
             End If
-            If Not UEError Then
+            If Not Valido Then
                 MsgBox("Campo 'Modalità di incasso' non valido.", MsgBoxStyle.Exclamation, "Controllo")
                 cmbDato14.Focus()
                 ControllaDati = False
@@ -411,7 +411,7 @@ ERR_ControllaDati:
     ''' DENOMINAZIONE; otherwise the existing text stays.
     ''' </summary>
     Private Sub Denominazione_CLIFOR() Handles txtDato6.LostFocus, txtDato7.LostFocus
-        On Error GoTo ERR_txtfornitore_LostFocus
+        On Error GoTo ERR_Denominazione_CLIFOR
         Dim Rec As New Recordset
         If Trim(txtDato6.Text) <> "" And Trim(txtDato7.Text) <> "" Then
             Rec.Open("SELECT DENOMINAZIONE FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & FmtSQLPar(txtDato6.Text) & "' AND CODICEIVA='" & FmtSQLPar(txtDato7.Text) & "'", Base)
@@ -427,7 +427,7 @@ ERR_ControllaDati:
             End If
         End If
         Exit Sub
-ERR_txtfornitore_LostFocus:
+ERR_Denominazione_CLIFOR:
         If GestioneERRORE(Err.Number, Err.Description, Me.Text & " Denominazione_CLIFOR", False) <> "N" Then
             Resume Next
         End If

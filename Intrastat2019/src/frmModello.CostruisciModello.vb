@@ -27,7 +27,7 @@ Partial Public Class frmModello
             tabModello.TabPages(3).Text = "Mod. INTRA-1 Quater"
             grpQuater.Text = "Sezione 3. Servizi resi registrati nel periodo"
             tabModello.TabPages(4).Text = "Mod. INTRA-1 Quinquies"
-            grpQuiquies.Text = "Sezione 4. Rettifiche ai servizi resi indicati in sezioni 3 di periodi precedenti"
+            grpQuinquies.Text = "Sezione 4. Rettifiche ai servizi resi indicati in sezioni 3 di periodi precedenti"
         Else
             Me.Text = "Modello INTRA-2 Anno 2019"
             tabModello.TabPages(0).Text = "Mod. INTRA-2"
@@ -38,7 +38,7 @@ Partial Public Class frmModello
             tabModello.TabPages(3).Text = "Mod. INTRA-2 Quater"
             grpQuater.Text = "Sezione 3. Servizi ricevuti registrati nel periodo"
             tabModello.TabPages(4).Text = "Mod. INTRA-2 Quinquies"
-            grpQuiquies.Text = "Sezione 4. Rettifiche ai servizi ricevuti indicati in sezioni 3 di periodi precedenti"
+            grpQuinquies.Text = "Sezione 4. Rettifiche ai servizi ricevuti indicati in sezioni 3 di periodi precedenti"
         End If
 
         ' This must stay after the If block, because Me.Text is only assigned inside its branches;

@@ -17,8 +17,8 @@ Partial Public Class frmModello
     Dim dsTer As New DataSet
     Dim daQuater As New OleDbDataAdapter
     Dim dsQuater As New DataSet
-    Dim daQuiquies As New OleDbDataAdapter
-    Dim dsQuiquies As New DataSet
+    Dim daQuinquies As New OleDbDataAdapter
+    Dim dsQuinquies As New DataSet
 
     Public Sub New()
         InitializeComponent()

@@ -42,13 +42,13 @@ Partial Public Class frmModello
                     Dim cmod As New clsCreaModelli
                     Cursor.Current = Cursors.WaitCursor
                     ' definizione della stringa di percorso modelli
-                    Dim str As String = System.IO.Path.GetDirectoryName(basModulo.CartellaDtb) + "\Modelli"
+                    Dim CartellaModelli As String = System.IO.Path.GetDirectoryName(basModulo.PercorsoDtb) + "\Modelli"
                     ' Inizializzazione stampa passando IdModello e nomeutente
                     Dim cModell As New clsCreaModelli
                     Cursor.Current = Cursors.WaitCursor
                     ' A False result is treated as templates not found in that folder; nothing is
                     ' printed and the form is re-enabled below.
-                    If cModell.IniziaStampa(str, lblID.Text, basModulo.ConnessioneVista) Then
+                    If cModell.IniziaStampa(CartellaModelli, lblID.Text, basModulo.ConnessioneVista) Then
                         Me.Refresh()
                         Cursor.Current = Cursors.WaitCursor
                         ' Stampa del modello

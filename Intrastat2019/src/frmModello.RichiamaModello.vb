@@ -221,8 +221,8 @@ Partial Public Class frmModello
                 End If
                 rsDasommare.Close()
             End If
-            daQuiquies.Fill(dsQuiquies, rsB, "M_INTRA_1_QUINQUIES")
-            rptcListaQuinquies.SetDataBinding(dsQuiquies, "M_INTRA_1_QUINQUIES")
+            daQuinquies.Fill(dsQuinquies, rsB, "M_INTRA_1_QUINQUIES")
+            rptcListaQuinquies.SetDataBinding(dsQuinquies, "M_INTRA_1_QUINQUIES")
         Else
             'modelli c2
             rsB.Open("SELECT * FROM M_INTRA_2_BIS" & Condizione & "", Base, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
@@ -296,8 +296,8 @@ Partial Public Class frmModello
                 End If
                 rsDasommare.Close()
             End If
-            daQuiquies.Fill(dsQuiquies, rsB, "M_INTRA_2_QUINQUIES")
-            rptcListaQuinquies.SetDataBinding(dsQuiquies, "M_INTRA_2_QUINQUIES")
+            daQuinquies.Fill(dsQuinquies, rsB, "M_INTRA_2_QUINQUIES")
+            rptcListaQuinquies.SetDataBinding(dsQuinquies, "M_INTRA_2_QUINQUIES")
         End If
 
         Cursor.Current = Cursors.Default
@@ -321,7 +321,7 @@ errori:
     ''' cells. Each grid has its own pair of columns: Bis and Quater use 1 and 2, Ter uses 4 and 5,
     ''' and Quinquies uses 5 and 6.
     ''' </summary>
-    Private Sub ControlloaCodiciIVA()
+    Private Sub ControlloCodiciIVA()
         Dim g As Janus.Windows.GridEX.GridEX = rptcListaBis
         Dim currentRow As Janus.Windows.GridEX.GridEXRow
         Dim PrimaColonna As Integer
@@ -401,7 +401,7 @@ errori:
     Private Sub lblQuaterAmmontare_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblQuaterAmmontare.TextChanged
         lblTot3.Text = lblQuaterAmmontare.Text
     End Sub
-    Private Sub llblQuinquiesAmmontare_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblQuinquiesAmmontare.TextChanged
+    Private Sub lblQuinquiesAmmontare_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblQuinquiesAmmontare.TextChanged
         lblTot4.Text = lblQuinquiesAmmontare.Text
     End Sub
     Private Sub lblBisNR_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBisNR.TextChanged

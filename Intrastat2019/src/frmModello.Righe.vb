@@ -81,7 +81,7 @@ Partial Public Class frmModello
         Select Case Griglia.Name
             Case "rptcListaTer" : ds = dsTer : Quadro = "TER"
             Case "rptcListaQuater" : ds = dsQuater : Quadro = "QUATER"
-            Case "rptcListaQuinquies" : ds = dsQuiquies : Quadro = "QUINQUIES"
+            Case "rptcListaQuinquies" : ds = dsQuinquies : Quadro = "QUINQUIES"
         End Select
         Return ds.Tables("M_INTRA_" & If(TipoModello = "C", "1", "2") & "_" & Quadro)
     End Function

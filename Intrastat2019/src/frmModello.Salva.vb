@@ -348,7 +348,7 @@ Partial Public Class frmModello
             End If
             If rptcListaQuinquies.RowCount > 0 Then
                 pgbTempo.Maximum = rptcListaQuinquies.RowCount
-                pgbTempo.Maximum = dsQuiquies.Tables("M_INTRA_1_QUINQUIES").Rows.Count
+                pgbTempo.Maximum = dsQuinquies.Tables("M_INTRA_1_QUINQUIES").Rows.Count
                 pgbTempo.Value = pgbTempo.Minimum
 
                 db.Open("SELECT * FROM M_INTRA_1_QUINQUIES", Base, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
@@ -356,8 +356,8 @@ Partial Public Class frmModello
                 IndiceSalto = 0
                 Dim rw As DataRow
 
-                For i = 0 To dsQuiquies.Tables("M_INTRA_1_QUINQUIES").Rows.Count - 1
-                    rw = dsQuiquies.Tables("M_INTRA_1_QUINQUIES").Rows(i)
+                For i = 0 To dsQuinquies.Tables("M_INTRA_1_QUINQUIES").Rows.Count - 1
+                    rw = dsQuinquies.Tables("M_INTRA_1_QUINQUIES").Rows(i)
                     If rw.RowState <> DataRowState.Deleted Then
                         IndiceSalto = IndiceSalto + 1
 
@@ -534,7 +534,7 @@ Partial Public Class frmModello
                 Base.Execute("DELETE * FROM M_INTRA_2_QUINQUIES WHERE ID=" & CLng(lblID.Text) & "")
             End If
             If rptcListaQuinquies.RowCount > 0 Then
-                pgbTempo.Maximum = dsQuiquies.Tables("M_INTRA_2_QUINQUIES").Rows.Count
+                pgbTempo.Maximum = dsQuinquies.Tables("M_INTRA_2_QUINQUIES").Rows.Count
                 pgbTempo.Value = pgbTempo.Minimum
 
                 db.Open("SELECT * FROM M_INTRA_2_QUINQUIES", Base, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
@@ -542,8 +542,8 @@ Partial Public Class frmModello
                 IndiceSalto = 0
                 Dim rw As DataRow
 
-                For i = 0 To dsQuiquies.Tables("M_INTRA_2_QUINQUIES").Rows.Count - 1
-                    rw = dsQuiquies.Tables("M_INTRA_2_QUINQUIES").Rows(i)
+                For i = 0 To dsQuinquies.Tables("M_INTRA_2_QUINQUIES").Rows.Count - 1
+                    rw = dsQuinquies.Tables("M_INTRA_2_QUINQUIES").Rows(i)
                     If rw.RowState <> DataRowState.Deleted Then
                         IndiceSalto = IndiceSalto + 1
 

@@ -105,7 +105,7 @@ Partial Class frmModello
         Me.Label30 = New System.Windows.Forms.Label()
         Me.lblQuinquiesNR = New System.Windows.Forms.Label()
         Me.Label33 = New System.Windows.Forms.Label()
-        Me.grpQuiquies = New Janus.Windows.EditControls.UIGroupBox()
+        Me.grpQuinquies = New Janus.Windows.EditControls.UIGroupBox()
         Me.rptcListaQuinquies = New Janus.Windows.GridEX.GridEX()
         Me.smallImageListStandard = New System.Windows.Forms.ImageList(Me.components)
         Me.uiCommandManagerStandard = New Janus.Windows.UI.CommandBars.UICommandManager(Me.components)
@@ -258,8 +258,8 @@ Partial Class frmModello
         Me.UiTabPage5.SuspendLayout()
         CType(Me.UiGroupBox18, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.UiGroupBox18.SuspendLayout()
-        CType(Me.grpQuiquies, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.grpQuiquies.SuspendLayout()
+        CType(Me.grpQuinquies, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grpQuinquies.SuspendLayout()
         CType(Me.rptcListaQuinquies, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.uiCommandManagerStandard, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.UiContextMenuRighi, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1288,7 +1288,7 @@ Partial Class frmModello
         'UiTabPage5
         '
         Me.UiTabPage5.Controls.Add(Me.UiGroupBox18)
-        Me.UiTabPage5.Controls.Add(Me.grpQuiquies)
+        Me.UiTabPage5.Controls.Add(Me.grpQuinquies)
         Me.UiTabPage5.Location = New System.Drawing.Point(1, 21)
         Me.UiTabPage5.Name = "UiTabPage5"
         Me.UiTabPage5.Size = New System.Drawing.Size(934, 496)
@@ -1359,17 +1359,17 @@ Partial Class frmModello
         Me.Label33.TabIndex = 4
         Me.Label33.Text = "Totale righe dettaglio"
         '
-        'grpQuiquies
+        'grpQuinquies
         '
-        Me.grpQuiquies.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.grpQuinquies.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.grpQuiquies.Controls.Add(Me.rptcListaQuinquies)
-        Me.grpQuiquies.Location = New System.Drawing.Point(3, 3)
-        Me.grpQuiquies.Name = "grpQuiquies"
-        Me.grpQuiquies.Size = New System.Drawing.Size(927, 443)
-        Me.grpQuiquies.TabIndex = 17
-        Me.grpQuiquies.VisualStyle = Janus.Windows.UI.Dock.PanelVisualStyle.Office2007
+        Me.grpQuinquies.Controls.Add(Me.rptcListaQuinquies)
+        Me.grpQuinquies.Location = New System.Drawing.Point(3, 3)
+        Me.grpQuinquies.Name = "grpQuinquies"
+        Me.grpQuinquies.Size = New System.Drawing.Size(927, 443)
+        Me.grpQuinquies.TabIndex = 17
+        Me.grpQuinquies.VisualStyle = Janus.Windows.UI.Dock.PanelVisualStyle.Office2007
         '
         'rptcListaQuinquies
         '
@@ -2145,8 +2145,8 @@ Partial Class frmModello
         CType(Me.UiGroupBox18, System.ComponentModel.ISupportInitialize).EndInit()
         Me.UiGroupBox18.ResumeLayout(False)
         Me.UiGroupBox18.PerformLayout()
-        CType(Me.grpQuiquies, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.grpQuiquies.ResumeLayout(False)
+        CType(Me.grpQuinquies, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpQuinquies.ResumeLayout(False)
         CType(Me.rptcListaQuinquies, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.uiCommandManagerStandard, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.UiContextMenuRighi, System.ComponentModel.ISupportInitialize).EndInit()

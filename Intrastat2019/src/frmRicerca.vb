@@ -2,22 +2,22 @@ Imports ADODB
 Imports Janus.Windows.GridEX
 
 ''' <summary>
-''' Lookup dialog. CortruisciRicerca fills the grid for one table key. OK or a double-click writes
+''' Lookup dialog. CostruisciRicerca fills the grid for one table key. OK or a double-click writes
 ''' the chosen row's cells to RisultatoRicerca (and, for some tables, RisultatoRicerca1 to 3), then
 ''' closes and disposes the form.
 ''' </summary>
 Public Class frmRicerca
 
     ''' <summary>
-    ''' Set by CortruisciRicerca and read again on OK and double-click to decide which cells are
+    ''' Set by CostruisciRicerca and read again on OK and double-click to decide which cells are
     ''' returned. It must hold the same string as the Case key that built the grid.
     ''' </summary>
     Dim TabellaRicerca As String
 
-    Private Sub txtFiltroContatti_TextChanged(sender As Object, e As System.EventArgs) Handles txtFiltro.TextChanged
+    Private Sub txtFiltro_TextChanged(sender As Object, e As System.EventArgs) Handles txtFiltro.TextChanged
 
         Dim filterCondition As Janus.Windows.GridEX.GridEXFilterCondition
-        ' Every branch of CortruisciRicerca adds a hidden column keyed "fulltext". Filtering on it
+        ' Every branch of CostruisciRicerca adds a hidden column keyed "fulltext". Filtering on it
         ' matches the typed text anywhere in the joined code and description, not in one column
         ' only.
         Dim column As GridEXColumn = rptcListaCerca.RootTable.Columns("fulltext")
@@ -34,7 +34,7 @@ Public Class frmRicerca
     ''' the earlier columns and rows in place. cParametro is used only by "Modelli", as the TIPO
     ''' value to match.
     ''' </summary>
-    Public Sub CortruisciRicerca(ByVal cTabellaRicerca As String, Optional cParametro As String = "")
+    Public Sub CostruisciRicerca(ByVal cTabellaRicerca As String, Optional cParametro As String = "")
         Dim rs As New ADODB.Recordset
         ' Six slots, indexes 0 to 5. "Modelli" uses all of them, so a branch needing a seventh
         ' field must enlarge this array.

@@ -12,7 +12,7 @@ Public Class frmRiepilogoAnno
     Public CodAnaAziendaDaCercare As String = ""
     Dim Denominazione As String = ""
 
-    Private Sub frmRiepilogoTrimestri_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRiepilogoAnno_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Rec As New ADODB.Recordset
         ' Single quotes in the code are doubled so it stays a valid SQL string literal.
         If CodAnaAziendaDaCercare <> "" Then
@@ -62,7 +62,7 @@ Public Class frmRiepilogoAnno
         Dim AcqEXTRA2 As Double = 0
         Dim AcqEXTRA3 As Double = 0
         Dim AcqEXTRA4 As Double = 0
-        Dim Trimetre As String = ""
+        Dim Periodo As String = ""
         Dim Rec As New ADODB.Recordset
 
         ' Clears the grid first so a repeated refresh does not append duplicate rows.
@@ -79,7 +79,7 @@ Public Class frmRiepilogoAnno
             AcqEXTRA2 = 0
             AcqEXTRA3 = 0
             AcqEXTRA4 = 0
-            Trimetre = ""
+            Periodo = ""
 
             Rec.Open("SELECT * FROM [M_INTRA_FRONTESPIZIO] WHERE CodiceAna='" & Replace(CodAnaAziendaDaCercare, "'", "''") & "' AND PERIODO='" & Format(Trimestre, "00") & "' ORDER BY TIPO, PERIODO", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             Do While Not Rec.EOF
@@ -88,9 +88,9 @@ Public Class frmRiepilogoAnno
                 ' 03" when periodicita is "M".
                 If Not IsDBNull(Rec.Fields("periodicita").Value) Then
                     If Rec.Fields("periodicita").Value = "M" Then
-                        Trimetre = "Mese " + Rec.Fields("PERIODO").Value
+                        Periodo = "Mese " + Rec.Fields("PERIODO").Value
                     Else
-                        Trimetre = "Trimestre " + Rec.Fields("PERIODO").Value
+                        Periodo = "Trimestre " + Rec.Fields("PERIODO").Value
                     End If
                 End If
 
@@ -114,8 +114,8 @@ Public Class frmRiepilogoAnno
             Loop
             ' A period with no rows, or none with periodicita set, adds no grid row, even if it
             ' has amounts.
-            If Trimetre <> "" Then
-                rptcListaTabella.AddItem(New Object() {Trimetre, AcqUE1, AcqUE2, AcqUE3, AcqUE4, AcqEXTRA1, AcqEXTRA2, AcqEXTRA3, AcqEXTRA4})
+            If Periodo <> "" Then
+                rptcListaTabella.AddItem(New Object() {Periodo, AcqUE1, AcqUE2, AcqUE3, AcqUE4, AcqEXTRA1, AcqEXTRA2, AcqEXTRA3, AcqEXTRA4})
             End If
             Rec.Close()
         Next
@@ -147,9 +147,9 @@ Public Class frmRiepilogoAnno
         Dim AcqEXTRA2 As Double = 0
         Dim AcqEXTRA3 As Double = 0
         Dim AcqEXTRA4 As Double = 0
-        Dim Trimetre As String = ""
+        Dim Periodo As String = ""
         Dim Rec As New ADODB.Recordset
-        Dim DefaultDir As String = ""
+        Dim PercorsoDtb2018 As String = ""
 
         Dim StringaConnessione As String = ""
         Dim Base2018 As New ADODB.Connection
@@ -157,10 +157,10 @@ Public Class frmRiepilogoAnno
 
         ' Reads the archive path stored under the "Intrastat2018" settings. If it is blank or the
         ' file is missing, the grid is cleared and stays empty.
-        DefaultDir = GetSetting("Intrastat2018", "Costanti", "Connessione", "")
-        If Trim(DefaultDir) <> "" Then
-            If System.IO.File.Exists(DefaultDir) Then
-                StringaConnessione = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DefaultDir & _
+        PercorsoDtb2018 = GetSetting("Intrastat2018", "Costanti", "Connessione", "")
+        If Trim(PercorsoDtb2018) <> "" Then
+            If System.IO.File.Exists(PercorsoDtb2018) Then
+                StringaConnessione = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & PercorsoDtb2018 & _
                     ";Mode=ReadWrite|Share Deny None;Persist Security Info=False;" & _
                     "Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;"
 
@@ -179,7 +179,7 @@ Public Class frmRiepilogoAnno
 
 
             For Trimestre As Integer = 1 To 12
-                Trimetre = ""
+                Periodo = ""
                 AcqUE1 = 0
                 AcqUE2 = 0
                 AcqUE3 = 0
@@ -194,9 +194,9 @@ Public Class frmRiepilogoAnno
 
                     If Not IsDBNull(Rec.Fields("periodicita").Value) Then
                         If Rec.Fields("periodicita").Value = "M" Then
-                            Trimetre = "Mese " + Rec.Fields("PERIODO").Value
+                            Periodo = "Mese " + Rec.Fields("PERIODO").Value
                         Else
-                            Trimetre = "Trimestre " + Rec.Fields("PERIODO").Value
+                            Periodo = "Trimestre " + Rec.Fields("PERIODO").Value
                         End If
                     End If
 
@@ -214,8 +214,8 @@ Public Class frmRiepilogoAnno
 
                     Rec.MoveNext()
                 Loop
-                If Trimetre <> "" Then
-                    rptcListaTabella.AddItem(New Object() {Trimetre, AcqUE1, AcqUE2, AcqUE3, AcqUE4, AcqEXTRA1, AcqEXTRA2, AcqEXTRA3, AcqEXTRA4})
+                If Periodo <> "" Then
+                    rptcListaTabella.AddItem(New Object() {Periodo, AcqUE1, AcqUE2, AcqUE3, AcqUE4, AcqEXTRA1, AcqEXTRA2, AcqEXTRA3, AcqEXTRA4})
                 End If
 
                 Rec.Close()

@@ -56,18 +56,18 @@ Public NotInheritable Class frmStart
         Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         ' ************  Connessione a database DatiGenerali  *************************
-        CartellaDtb = GetSetting("Intrastat2019", "Costanti", "Connessione")
+        PercorsoDtb = GetSetting("Intrastat2019", "Costanti", "Connessione")
         ' With no saved path, the default under CommonApplicationData is stored so later starts
         ' read it from the settings.
-        If Trim(CartellaDtb) = "" Then
-            CartellaDtb = System.Environment.GetFolderPath(System.Environment.SpecialFolder.CommonApplicationData)
-            CartellaDtb = CartellaDtb + "\ZallaFen\Intrastat2019\Dati2019.mdb"
-            SaveSetting("Intrastat2019", "Costanti", "Connessione", CartellaDtb)
+        If Trim(PercorsoDtb) = "" Then
+            PercorsoDtb = System.Environment.GetFolderPath(System.Environment.SpecialFolder.CommonApplicationData)
+            PercorsoDtb = PercorsoDtb + "\ZallaFen\Intrastat2019\Dati2019.mdb"
+            SaveSetting("Intrastat2019", "Costanti", "Connessione", PercorsoDtb)
         End If
 
         ' se non viene trovato il file viene effettuata la ricerca dello stesso
-        If File.Exists(CartellaDtb) Then
-            connessioneVista = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & CartellaDtb & ";Mode=ReadWrite|Share Deny None;Persist Security Info=False;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;"
+        If File.Exists(PercorsoDtb) Then
+            connessioneVista = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & PercorsoDtb & ";Mode=ReadWrite|Share Deny None;Persist Security Info=False;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;"
             Base.ConnectionString = connessioneVista
         Else
             Me.Enabled = True
@@ -80,9 +80,9 @@ Public NotInheritable Class frmStart
             If openfiledialogDatabase.FileName <> "Dati2019.mdb" Then
                 ' imposto la connessione al file Dati
                 SaveSetting("Intrastat2019", "Costanti", "Connessione", openfiledialogDatabase.FileName)
-                CartellaDtb = openfiledialogDatabase.FileName
+                PercorsoDtb = openfiledialogDatabase.FileName
 
-                connessioneVista = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & CartellaDtb & ";Mode=ReadWrite|Share Deny None;Persist Security Info=False;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;"
+                connessioneVista = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & PercorsoDtb & ";Mode=ReadWrite|Share Deny None;Persist Security Info=False;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;"
                 Base.ConnectionString = connessioneVista
             Else
                 End

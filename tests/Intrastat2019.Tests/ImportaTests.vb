@@ -100,7 +100,7 @@ End Class
 ''' Aiuto dei test di importazione, verifica e file telematico: apre basModulo.Base su un file dati
 ''' nuovo con l'azienda di prova; le istanze predefinite dei moduli (My.Forms) e i loro controlli.
 ''' </summary>
-Friend Module ProvaExtra
+Friend Module AiutoProve
 
     Private Const Tutti As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
 
