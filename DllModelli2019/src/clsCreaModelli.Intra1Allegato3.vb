@@ -27,7 +27,7 @@ Partial Public Class clsCreaModelli
         Dim FontCode As Integer
         ' Lucida Console is monospaced, so it gives each value a width proportional to its
         ' character count, which matters in the narrow boxes of the form.
-        FontCode = doc.AddFont("Lucida Console", False, False, False, False, 1)
+        FontCode = doc.AddFont("Lucida Console", False, False, False, False, PDFCreatorPilotLib.fontCharset.fcDefault)
         ' This size stays in effect for every value below, because the font is never changed
         ' afterwards.
         doc.UseFont(FontCode, 8)

@@ -247,11 +247,11 @@ Public Class frmImportaCSV
                 ' Goes through MSDASQL and the ODBC DSN named Text Files, which must exist on the
                 ' machine. DBQ and DefaultDir both point at PathTemplate, so "intra1bis.csv" in
                 ' the SELECT resolves to the copy just made.
-                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate & "" & ""
+                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extended Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate
                 dbsO.Open()
-                ' Cursor type 3 is adOpenStatic and lock type 1 is adLockReadOnly. The static
-                ' cursor is what lets RecordCount give the row count used for the progress bar.
-                rstO.Open("SELECT * FROM intra1bis.csv", dbsO, 3, 1)
+                ' The static cursor is what lets RecordCount give the row count used for the progress
+                ' bar.
+                rstO.Open("SELECT * FROM intra1bis.csv", dbsO, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 ' The column check runs only when the file has at least one row. An empty file
                 ' skips both the check and the loop, and still ends with the completion message.
                 If rstO.EOF = False Then
@@ -403,9 +403,9 @@ Public Class frmImportaCSV
 
                 File.Copy(FilePath, PathTemplate & "intra1ter.csv")
 
-                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate & "" & ""
+                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extended Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate
                 dbsO.Open()
-                rstO.Open("SELECT * FROM intra1ter.csv", dbsO, 3, 1)
+                rstO.Open("SELECT * FROM intra1ter.csv", dbsO, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 If rstO.EOF = False Then
                     rstO.MoveLast()
                     rstO.MoveFirst()
@@ -530,9 +530,9 @@ Public Class frmImportaCSV
 
                 File.Copy(FilePath, PathTemplate & "intra1quater.csv")
 
-                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate & "" & ""
+                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extended Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate
                 dbsO.Open()
-                rstO.Open("SELECT * FROM intra1quater.csv", dbsO, 3, 1)
+                rstO.Open("SELECT * FROM intra1quater.csv", dbsO, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 If rstO.EOF = False Then
                     rstO.MoveLast()
                     rstO.MoveFirst()
@@ -664,9 +664,9 @@ Public Class frmImportaCSV
 
                 File.Copy(FilePath, PathTemplate & "intra1quinquies.csv")
 
-                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate & "" & ""
+                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extended Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate
                 dbsO.Open()
-                rstO.Open("SELECT * FROM intra1quinquies.csv", dbsO, 3, 1)
+                rstO.Open("SELECT * FROM intra1quinquies.csv", dbsO, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 If rstO.EOF = False Then
                     rstO.MoveLast()
                     rstO.MoveFirst()
@@ -828,9 +828,9 @@ Public Class frmImportaCSV
 
                 File.Copy(FilePath, PathTemplate & "intra2bis.csv")
 
-                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate & "" & ""
+                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extended Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate
                 dbsO.Open()
-                rstO.Open("SELECT * FROM intra2bis.csv", dbsO, 3, 1)
+                rstO.Open("SELECT * FROM intra2bis.csv", dbsO, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 If rstO.EOF = False Then
                     rstO.MoveLast()
                     rstO.MoveFirst()
@@ -960,9 +960,9 @@ Public Class frmImportaCSV
 
                 File.Copy(FilePath, PathTemplate & "intra2ter.csv")
 
-                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate & "" & ""
+                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extended Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate
                 dbsO.Open()
-                rstO.Open("SELECT * FROM intra2ter.csv", dbsO, 3, 1)
+                rstO.Open("SELECT * FROM intra2ter.csv", dbsO, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 If rstO.EOF = False Then
                     rstO.MoveLast()
                     rstO.MoveFirst()
@@ -1093,9 +1093,9 @@ Public Class frmImportaCSV
 
                 File.Copy(FilePath, PathTemplate & "intra2quater.csv")
 
-                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate & "" & ""
+                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extended Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate
                 dbsO.Open()
-                rstO.Open("SELECT * FROM intra2quater.csv", dbsO, 3, 1)
+                rstO.Open("SELECT * FROM intra2quater.csv", dbsO, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 If rstO.EOF = False Then
                     rstO.MoveLast()
                     rstO.MoveFirst()
@@ -1230,9 +1230,9 @@ Public Class frmImportaCSV
 
                 File.Copy(FilePath, PathTemplate & "intra2quinquies.csv")
 
-                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate & "" & ""
+                dbsO.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extended Properties= DSN=Text Files;DBQ=" & PathTemplate & ";DefaultDir=" & PathTemplate
                 dbsO.Open()
-                rstO.Open("SELECT * FROM intra2quinquies.csv", dbsO, 3, 1)
+                rstO.Open("SELECT * FROM intra2quinquies.csv", dbsO, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 If rstO.EOF = False Then
                     rstO.MoveLast()
                     rstO.MoveFirst()

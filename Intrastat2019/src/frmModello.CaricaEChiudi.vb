@@ -12,9 +12,7 @@ Partial Public Class frmModello
         ' The prompt appears only when this flag is set; otherwise the form closes without saving
         ' or opening another screen.
         If ControllaUscita Then
-            ' The style sum is OkCancel (1) plus AbortRetryIgnore (2), which is 3, the
-            ' Yes/No/Cancel button set, so only Yes, No or Cancel can come back.
-            Select Case MsgBox("Salvo le modifiche?", MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question, Me.Text)
+            Select Case MsgBox("Salvo le modifiche?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, Me.Text)
                 Case MsgBoxResult.Yes
                     Salva()
                     If InviaFile Then
@@ -206,11 +204,9 @@ Partial Public Class frmModello
         Exit Sub
 
 errTrap:
-        Dim stringaErrore As String = basGestioneErrore.GestioneERRORE(Err.Number, Err.Description, Me.Text & " frmModello_Load", False)
-
         ' Unless the handler returns "N", loading goes on after the failing statement, so some
         ' fields may stay empty.
-        If stringaErrore <> "N" Then
+        If basGestioneErrore.GestioneERRORE(Err.Number, Err.Description, Me.Text & " frmModello_Load", False) <> "N" Then
             Resume Next
         End If
     End Sub

@@ -22,7 +22,7 @@ Partial Public Class frmModello
                     ' The label text is the running total, so it must always hold text that CLng
                     ' can parse. For example, "1000" with old 200 and new 350 gives 1150 before
                     ' rounding. An insert passes old 0 and a delete passes new 0.
-                    lblBisAmmontare.Text = ArrotondaImporto(CStr(CLng(lblBisAmmontare.Text) + ImportoNuovo - ImportoVecchio))
+                    lblBisAmmontare.Text = ArrotondaImporto(CLng(lblBisAmmontare.Text) + ImportoNuovo - ImportoVecchio)
                 End If
                 ' "C" selects the INTRA-1 captions. Any other value, including an empty one,
                 ' selects the INTRA-2 captions.
@@ -47,7 +47,7 @@ Partial Public Class frmModello
                 If DaCancellazioneQuadro = True Then
                     lblTerAmmontare.Text = "0"
                 Else
-                    lblTerAmmontare.Text = ArrotondaImporto(CStr(CLng(lblTerAmmontare.Text) + ImportoNuovo - ImportoVecchio))
+                    lblTerAmmontare.Text = ArrotondaImporto(CLng(lblTerAmmontare.Text) + ImportoNuovo - ImportoVecchio)
                 End If
                 If TipoModello = "C" Then
                     If Griglia.RowCount <> 0 Then
@@ -68,7 +68,7 @@ Partial Public Class frmModello
                 If DaCancellazioneQuadro = True Then
                     lblQuaterAmmontare.Text = "0"
                 Else
-                    lblQuaterAmmontare.Text = ArrotondaImporto(CStr(CLng(lblQuaterAmmontare.Text) + ImportoNuovo - ImportoVecchio))
+                    lblQuaterAmmontare.Text = ArrotondaImporto(CLng(lblQuaterAmmontare.Text) + ImportoNuovo - ImportoVecchio)
                 End If
 
                 If TipoModello = "C" Then
@@ -89,7 +89,7 @@ Partial Public Class frmModello
                 If DaCancellazioneQuadro = True Then
                     lblQuinquiesAmmontare.Text = "0"
                 Else
-                    lblQuinquiesAmmontare.Text = ArrotondaImporto(CStr(CLng(lblQuinquiesAmmontare.Text) + ImportoNuovo - ImportoVecchio))
+                    lblQuinquiesAmmontare.Text = ArrotondaImporto(CLng(lblQuinquiesAmmontare.Text) + ImportoNuovo - ImportoVecchio)
                 End If
 
                 If TipoModello = "C" Then
@@ -109,26 +109,22 @@ Partial Public Class frmModello
 
     End Sub
 
-    ''' <summary>
-    ''' Each integer is assigned directly to Enabled, so it must be a valid InheritableBoolean
-    ''' value.
-    ''' </summary>
-    Private Sub AbilitaControlli(ByVal Frontespizio_1V_2F As Integer, ByVal Righe_1V_2F As Integer)
-        uiCommandManagerStandard.Commands("cmdInserisci").Enabled = Righe_1V_2F
-        uiCommandManagerStandard.Commands("cmdModifica").Enabled = Righe_1V_2F
-        uiCommandManagerStandard.Commands("cmdInserisciCliFor").Enabled = Righe_1V_2F
-        uiCommandManagerStandard.Commands("cmdElimina").Enabled = Righe_1V_2F
-        uiCommandManagerStandard.Commands("Controllo Codici IVA").Enabled = Righe_1V_2F
-        uiCommandManagerStandard.Commands("cmdEliminaQuadro").Enabled = Righe_1V_2F
+    Private Sub AbilitaControlli(ByVal Frontespizio As Janus.Windows.UI.InheritableBoolean, ByVal Righe As Janus.Windows.UI.InheritableBoolean)
+        uiCommandManagerStandard.Commands("cmdInserisci").Enabled = Righe
+        uiCommandManagerStandard.Commands("cmdModifica").Enabled = Righe
+        uiCommandManagerStandard.Commands("cmdInserisciCliFor").Enabled = Righe
+        uiCommandManagerStandard.Commands("cmdElimina").Enabled = Righe
+        uiCommandManagerStandard.Commands("Controllo Codici IVA").Enabled = Righe
+        uiCommandManagerStandard.Commands("cmdEliminaQuadro").Enabled = Righe
 
     End Sub
 
     Private Sub tabModello_SelectedTabChanged(ByVal sender As System.Object, ByVal e As Janus.Windows.UI.Tab.TabEventArgs) Handles tabModello.SelectedTabChanged
-        ' Tab 0 passes 2 for the row commands and every other tab passes 1.
+        ' Tab 0 disables the row commands and every other tab enables them.
         If tabModello.SelectedIndex = 0 Then
-            AbilitaControlli(1, 2)
+            AbilitaControlli(Janus.Windows.UI.InheritableBoolean.True, Janus.Windows.UI.InheritableBoolean.False)
         Else
-            AbilitaControlli(2, 1)
+            AbilitaControlli(Janus.Windows.UI.InheritableBoolean.False, Janus.Windows.UI.InheritableBoolean.True)
         End If
 
         'e anche quello dei Quadri FT e Operatori
