@@ -78,9 +78,7 @@ Public Class frmINTRA2Bis
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Dim Risp As MsgBoxResult
-        Risp = MsgBox("Salvare prima di uscire?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, Me.Text)
-        Select Case Risp
+        Select Case MsgBox("Salvare prima di uscire?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, Me.Text)
             Case MsgBoxResult.No
                 ' An empty Dato(1) tells the caller no row was saved. Salva sets it to "1".
                 Dato(1) = ""
@@ -233,16 +231,15 @@ Public Class frmINTRA2Bis
         ControllaDati = True
         If txtDato2.Enabled = True Then
             If Trim(txtDato2.Text) = "" Then
-                MsgBox("Campo 'Stato' obbligatorio.", 48, "Controllo")
+                MsgBox("Campo 'Stato' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                 txtDato2.Focus()
                 ControllaDati = False
                 Exit Function
             End If
-            ' Doubling single quotes keeps a quote in the code from ending the SQL literal. The
-            ' values 3 and 1 are the ADO constants for a static cursor and a read-only lock.
-            rs.Open("SELECT CODICE FROM STATO WHERE CODICE='" & Replace(txtDato2.Text, "'", "''") & "'", Base, 3, 1)
+            ' Doubling single quotes keeps a quote in the code from ending the SQL literal.
+            rs.Open("SELECT CODICE FROM STATO WHERE CODICE='" & Replace(txtDato2.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF Then
-                MsgBox("Campo 'Stato' inesistente in archivio.", 48, "Controllo")
+                MsgBox("Campo 'Stato' inesistente in archivio.", MsgBoxStyle.Exclamation, "Controllo")
                 rs.Close()
                 txtDato2.Focus()
                 ControllaDati = False
@@ -252,7 +249,7 @@ Public Class frmINTRA2Bis
         End If
         If txtDato3.Enabled = True Then
             If Trim(txtDato3.Text) = "" Then
-                MsgBox("Campo 'Codice IVA' obbligatorio.", 48, "Controllo")
+                MsgBox("Campo 'Codice IVA' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                 txtDato3.Focus()
                 ControllaDati = False
                 Exit Function
@@ -274,7 +271,7 @@ Public Class frmINTRA2Bis
             ' The numeric box holds 0 when left empty, so 0 counts as missing. A real zero amount
             ' cannot be entered.
             If txtDato4.Value = 0 Then
-                MsgBox("Campo 'Ammontare delle operazioni in euro' obbligatorio.", 48, "Controllo")
+                MsgBox("Campo 'Ammontare delle operazioni in euro' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                 txtDato4.Focus()
                 ControllaDati = False
                 Exit Function
@@ -284,7 +281,7 @@ Public Class frmINTRA2Bis
             'Importo in valuta obbligatorio SOLO SE importo in euro valorizzato
             If txtDato4.Value <> 0 Then
                 If txtDato5.Value = 0 Then
-                    MsgBox("Campo 'Ammontare delle operazioni in valuta' obbligatorio.", 48, "Controllo")
+                    MsgBox("Campo 'Ammontare delle operazioni in valuta' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato5.Focus()
                     ControllaDati = False
                     Exit Function
@@ -294,7 +291,7 @@ Public Class frmINTRA2Bis
         If txtDato6.Enabled = True Then
             If cmbTipoCompilazione.Text = "Mensile solo dati statistici minore 20 milioni di euro" Then
                 If Trim(txtDato6.Text) = "" Then
-                    MsgBox("Campo 'Natura Trans.' obbligatorio.", 48, "Controllo")
+                    MsgBox("Campo 'Natura Trans.' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato6.Focus()
                     ControllaDati = False
                     Exit Function
@@ -302,16 +299,16 @@ Public Class frmINTRA2Bis
             End If
             If cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro" Then
                 If Trim(txtDato6.Text) = "" Then
-                    MsgBox("Campo 'Natura Trans.' obbligatorio.", 48, "Controllo")
+                    MsgBox("Campo 'Natura Trans.' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato6.Focus()
                     ControllaDati = False
                     Exit Function
                 End If
             End If
             If Trim(txtDato6.Text) <> "" Then
-                rs.Open("SELECT CODICE FROM NATURA_TRANS WHERE CODICE='" & Replace(txtDato6.Text, "'", "''") & "'", Base, 3, 1)
+                rs.Open("SELECT CODICE FROM NATURA_TRANS WHERE CODICE='" & Replace(txtDato6.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 If rs.EOF Then
-                    MsgBox("Campo 'Natura Trans.' inesistente in archivio.", 48, "Controllo")
+                    MsgBox("Campo 'Natura Trans.' inesistente in archivio.", MsgBoxStyle.Exclamation, "Controllo")
                     rs.Close()
                     txtDato6.Focus()
                     ControllaDati = False
@@ -323,7 +320,7 @@ Public Class frmINTRA2Bis
         If txtDato7.Enabled = True Then
             If cmbTipoCompilazione.Text = "Mensile solo dati statistici minore 20 milioni di euro" Then
                 If Trim(txtDato7.Text) = "" Then
-                    MsgBox("Campo 'Nomenclatura combinata' obbligatorio.", 48, "Controllo")
+                    MsgBox("Campo 'Nomenclatura combinata' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato7.Focus()
                     ControllaDati = False
                     Exit Function
@@ -331,16 +328,16 @@ Public Class frmINTRA2Bis
             End If
             If cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro" Then
                 If Trim(txtDato7.Text) = "" Then
-                    MsgBox("Campo 'Nomenclatura combinata' obbligatorio.", 48, "Controllo")
+                    MsgBox("Campo 'Nomenclatura combinata' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato7.Focus()
                     ControllaDati = False
                     Exit Function
                 End If
             End If
             If Trim(txtDato7.Text) <> "" Then
-                rs.Open("SELECT CODICE FROM NOMENCLATURA_COMBINATA WHERE CODICE='" & Replace(txtDato7.Text, "'", "''") & "'", Base, 3, 1)
+                rs.Open("SELECT CODICE FROM NOMENCLATURA_COMBINATA WHERE CODICE='" & Replace(txtDato7.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 If rs.EOF Then
-                    MsgBox("Campo 'Nomenclatura combinata' inesistente in archivio.", 48, "Controllo")
+                    MsgBox("Campo 'Nomenclatura combinata' inesistente in archivio.", MsgBoxStyle.Exclamation, "Controllo")
                     rs.Close()
                     txtDato7.Focus()
                     ControllaDati = False
@@ -352,7 +349,7 @@ Public Class frmINTRA2Bis
         If txtDato11.Enabled = True Then
             If cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro" Then
                 If Trim(txtDato11.Text) = "" Then
-                    MsgBox("Campo 'Cond. Cons.' obbligatorio.", 48, "Controllo")
+                    MsgBox("Campo 'Cond. Cons.' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato11.Focus()
                     ControllaDati = False
                     Exit Function
@@ -361,9 +358,9 @@ Public Class frmINTRA2Bis
             If Trim(txtDato11.Text) <> "" Then
                 ' The delivery terms code is matched on the CODICEA column, not CODICE like the
                 ' other lookups.
-                rs.Open("SELECT CODICE FROM COND_CONS WHERE CODICEA='" & Replace(txtDato11.Text, "'", "''") & "'", Base, 3, 1)
+                rs.Open("SELECT CODICE FROM COND_CONS WHERE CODICEA='" & Replace(txtDato11.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 If rs.EOF Then
-                    MsgBox("Campo 'Cond. Cons.' inesistente in archivio.", 48, "Controllo")
+                    MsgBox("Campo 'Cond. Cons.' inesistente in archivio.", MsgBoxStyle.Exclamation, "Controllo")
                     rs.Close()
                     txtDato11.Focus()
                     ControllaDati = False
@@ -375,7 +372,7 @@ Public Class frmINTRA2Bis
         If txtDato12.Enabled = True Then
             If cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro" Then
                 If txtDato12.Value = 0 Then
-                    MsgBox("Campo 'Modo Trasp.' obbligatorio.", 48, "Controllo")
+                    MsgBox("Campo 'Modo Trasp.' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato12.Focus()
                     ControllaDati = False
                     Exit Function
@@ -384,9 +381,9 @@ Public Class frmINTRA2Bis
             ' Transport mode is numeric, so 0 means empty. The lookup uses the box text rather
             ' than Value.
             If txtDato12.Value <> 0 Then
-                rs.Open("SELECT CODICE FROM MODO_TRASP WHERE CODICE='" & Replace(txtDato12.Text, "'", "''") & "'", Base, 3, 1)
+                rs.Open("SELECT CODICE FROM MODO_TRASP WHERE CODICE='" & Replace(txtDato12.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
                 If rs.EOF Then
-                    MsgBox("Campo 'Modo Trasp.' inesistente in archivio.", 48, "Controllo")
+                    MsgBox("Campo 'Modo Trasp.' inesistente in archivio.", MsgBoxStyle.Exclamation, "Controllo")
                     rs.Close()
                     txtDato12.Focus()
                     ControllaDati = False
@@ -399,7 +396,7 @@ Public Class frmINTRA2Bis
         ' them is looked up, even under a type that disables them.
         If cmbTipoCompilazione.Text = "Mensile solo dati statistici minore 20 milioni di euro" Then
             If Trim(txtDato13.Text) = "" Then
-                MsgBox("Campo 'Paese di provenienza' obbligatorio.", 48, "Controllo")
+                MsgBox("Campo 'Paese di provenienza' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                 txtDato13.Focus()
                 ControllaDati = False
                 Exit Function
@@ -408,16 +405,16 @@ Public Class frmINTRA2Bis
 
         If cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro" Then
             If Trim(txtDato13.Text) = "" Then
-                MsgBox("Campo 'Paese di provenienza' obbligatorio.", 48, "Controllo")
+                MsgBox("Campo 'Paese di provenienza' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                 txtDato13.Focus()
                 ControllaDati = False
                 Exit Function
             End If
         End If
         If Trim(txtDato13.Text) <> "" Then
-            rs.Open("SELECT CODICE FROM STATO WHERE CODICE='" & Replace(txtDato13.Text, "'", "''") & "'", Base, 3, 1)
+            rs.Open("SELECT CODICE FROM STATO WHERE CODICE='" & Replace(txtDato13.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF Then
-                MsgBox("Campo 'Paese di provenienza' inesistente in archivio.", 48, "Controllo")
+                MsgBox("Campo 'Paese di provenienza' inesistente in archivio.", MsgBoxStyle.Exclamation, "Controllo")
                 rs.Close()
                 txtDato13.Focus()
                 ControllaDati = False
@@ -427,7 +424,7 @@ Public Class frmINTRA2Bis
         End If
         If cmbTipoCompilazione.Text = "Mensile solo dati statistici minore 20 milioni di euro" Then
             If Trim(txtDato14.Text) = "" Then
-                MsgBox("Campo 'Paese di origine della merce' obbligatorio.", 48, "Controllo")
+                MsgBox("Campo 'Paese di origine della merce' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                 txtDato14.Focus()
                 ControllaDati = False
                 Exit Function
@@ -436,16 +433,16 @@ Public Class frmINTRA2Bis
 
         If cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro" Then
             If Trim(txtDato14.Text) = "" Then
-                MsgBox("Campo 'Paese di origine della merce' obbligatorio.", 48, "Controllo")
+                MsgBox("Campo 'Paese di origine della merce' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                 txtDato14.Focus()
                 ControllaDati = False
                 Exit Function
             End If
         End If
         If Trim(txtDato14.Text) <> "" Then
-            rs.Open("SELECT CODICE FROM PAESI_INTERNAZIONALI WHERE CODICE='" & Replace(txtDato14.Text, "'", "''") & "'", Base, 3, 1)
+            rs.Open("SELECT CODICE FROM PAESI_INTERNAZIONALI WHERE CODICE='" & Replace(txtDato14.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF Then
-                MsgBox("Campo 'Paese di origine della merce' inesistente in archivio.", 48, "Controllo")
+                MsgBox("Campo 'Paese di origine della merce' inesistente in archivio.", MsgBoxStyle.Exclamation, "Controllo")
                 rs.Close()
                 txtDato14.Focus()
                 ControllaDati = False
@@ -456,7 +453,7 @@ Public Class frmINTRA2Bis
 
         If cmbTipoCompilazione.Text = "Mensile solo dati statistici minore 20 milioni di euro" Then
             If Trim(txtDato15.Text) = "" Then
-                MsgBox("Campo 'Provincia di destinazione della merce' obbligatorio.", 48, "Controllo")
+                MsgBox("Campo 'Provincia di destinazione della merce' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                 txtDato15.Focus()
                 ControllaDati = False
                 Exit Function
@@ -464,16 +461,16 @@ Public Class frmINTRA2Bis
         End If
         If cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro" Then
             If Trim(txtDato15.Text) = "" Then
-                MsgBox("Campo 'Provincia di destinazione della merce' obbligatorio.", 48, "Controllo")
+                MsgBox("Campo 'Provincia di destinazione della merce' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                 txtDato15.Focus()
                 ControllaDati = False
                 Exit Function
             End If
         End If
         If Trim(txtDato15.Text) <> "" Then
-            rs.Open("SELECT CODICE FROM PROVINCE WHERE CODICE='" & Replace(txtDato15.Text, "'", "''") & "'", Base, 3, 1)
+            rs.Open("SELECT CODICE FROM PROVINCE WHERE CODICE='" & Replace(txtDato15.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF Then
-                MsgBox("Campo 'Provincia di destinazione della merce' inesistente in archivio.", 48, "Controllo")
+                MsgBox("Campo 'Provincia di destinazione della merce' inesistente in archivio.", MsgBoxStyle.Exclamation, "Controllo")
                 rs.Close()
                 txtDato15.Focus()
                 ControllaDati = False
@@ -511,7 +508,7 @@ Errore:
         On Error GoTo Errore
         Dim rs As New ADODB.Recordset
         If Trim(txtDato2.Text) <> "" And Trim(txtDato3.Text) <> "" Then
-            rs.Open("SELECT DENOMINAZIONE FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & FmtSQLPar(txtDato2.Text) & "' AND CODICEIVA='" & FmtSQLPar(txtDato3.Text) & "'", Base, 3, 1)
+            rs.Open("SELECT DENOMINAZIONE FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & FmtSQLPar(txtDato2.Text) & "' AND CODICEIVA='" & FmtSQLPar(txtDato3.Text) & "'", Base, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rs.EOF Then
                 ' The name is overwritten only when a supplier with this state and code exists and
                 ' has a name. Otherwise the name already typed is kept.
@@ -522,7 +519,7 @@ Errore:
             rs.Close()
             ' A warning only. Blocking an invalid code is left to ControllaDati.
             If Not ControlloCodiceIVAEuropeo(txtDato2.Text, txtDato3.Text) Then
-                MsgBox("Codice IVA formalmente errato.", 48, "Controllo Partita IVA Europeo")
+                MsgBox("Codice IVA formalmente errato.", MsgBoxStyle.Exclamation, "Controllo Partita IVA Europeo")
             End If
         End If
         Exit Sub
@@ -539,21 +536,21 @@ Errore:
             ' The online check lives in clsControlloVAT2019. It is a separate call from
             ' ControlloCodiceIVAEuropeo, which the save path and focus checks use.
             If clsVAT.ControlloPartitaIVA(txtDato2.Text, txtDato3.Text) Then
-                MsgBox("Codice IVA Corretto.", 64, "Controllo Partita IVA Europeo")
+                MsgBox("Codice IVA Corretto.", MsgBoxStyle.Information, "Controllo Partita IVA Europeo")
             Else
                 ' An empty error text means the check ran and rejected the code. Any other text is
                 ' an error message from the check itself, shown with the critical icon.
                 If Len(clsVAT.RestituisciErrorePIVA) = 0 Then
-                    MsgBox("Codice IVA errato.", 48, "Controllo Partita IVA Europeo")
+                    MsgBox("Codice IVA errato.", MsgBoxStyle.Exclamation, "Controllo Partita IVA Europeo")
                 Else
                     ' The wait cursor is cleared before the critical message so it does not stay
                     ' up while the box waits for the user.
                     Me.Cursor = Cursors.Default
-                    MsgBox(clsVAT.RestituisciErrorePIVA, 16, "Controllo Partita IVA Europeo")
+                    MsgBox(clsVAT.RestituisciErrorePIVA, MsgBoxStyle.Critical, "Controllo Partita IVA Europeo")
                 End If
             End If
         Else
-            MsgBox("Dati insufficienti per fare il controllo del codice iva.", 48, "Controllo Partita IVA Europeo")
+            MsgBox("Dati insufficienti per fare il controllo del codice iva.", MsgBoxStyle.Exclamation, "Controllo Partita IVA Europeo")
             If Trim(txtDato2.Text) = "" Then
                 txtDato2.Focus()
             End If

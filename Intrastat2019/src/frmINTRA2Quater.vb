@@ -80,9 +80,7 @@ Public Class frmINTRA2Quater
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Dim Risposta As Byte
-        Risposta = MsgBox("Salvare prima di uscire?", MsgBoxStyle.Question Or MsgBoxStyle.YesNoCancel, Text)
-        Select Case Risposta
+        Select Case MsgBox("Salvare prima di uscire?", MsgBoxStyle.Question Or MsgBoxStyle.YesNoCancel, Text)
             Case MsgBoxResult.No
                 Dato(1) = ""
                 Me.Close()

@@ -106,12 +106,9 @@ Public Class frmINTRA2Quinquies
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp7.Click, cmdHelp2.Click, cmdHelp15.Click, cmdHelp12.Click, cmdHelp6.Click   'Aiuto per la compilazione
-        Dim CB As Button
-
         ' All help buttons share this handler and branch on the control Name, so renaming a button
         ' in the designer silently disables its lookup.
-        CB = sender
-        Select Case CB.Name
+        Select Case CType(sender, Button).Name
             Case "cmdHelp2"
                 frmRicerca.CostruisciRicerca("SEZIONI_DOGANALI", "")
                 frmRicerca.ShowDialog()
@@ -390,9 +387,7 @@ ERR_ControllaDati:
         Dim KeyAscii As Short
         KeyAscii = Asc(e.KeyChar)
         If KeyAscii <> 8 Then
-            If KeyAscii <> 8 Then
-                If KeyAscii < 48 Or KeyAscii > 57 Then KeyAscii = 0
-            End If
+            If KeyAscii < 48 Or KeyAscii > 57 Then KeyAscii = 0
         End If
         e.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then

@@ -111,7 +111,7 @@ Public Class DialoghiTests
         C("txtDato9").Value = 640
         Assert.Equal("", Ok())
         Assert.Equal({"1", "3", "19", "-", "150", "640"}, {basModulo.Dato(1), basModulo.Dato(2), basModulo.Dato(4), basModulo.Dato(7), basModulo.Dato(8), basModulo.Dato(9)})
-        Assert.Equal(-150.0, CDbl(basModulo.DatoImportoNuovo))
+        Assert.Equal(-150.0, basModulo.DatoImportoNuovo)
     End Sub
 
     <Theory>
