@@ -105,13 +105,6 @@ Namespace ADODB
             End Get
         End Property
 
-        Public ReadOnly Property BOF As Boolean
-            Get
-                Carica()
-                Return Pos < 0 OrElse Righe.Count = 0
-            End Get
-        End Property
-
         ' Con il cursore forward-only ADO (cursore lato server) non conosce il numero di righe: -1.
         Public ReadOnly Property RecordCount As Integer
             Get

@@ -1,8 +1,7 @@
 ' Stand-in for the commercial data grid (namespace Janus.Windows.GridEX): GridEX is a read-only
 ' DataGridView in virtual mode over the rows of a DataTable: the one given to SetDataBinding (bound),
 ' or an internal one with one column per grid column (unbound). Columns are bound by DataMember, or
-' by Key when DataMember is empty (case ignored). Cells(i) counts hidden columns; deleting a row
-' marks its DataRow deleted.
+' by Key when DataMember is empty (case ignored). Cells(i) counts hidden columns.
 ' LayoutString (GridEXLayout, kept in the form's .resx) is plain text: one column per line,
 '   Key|Caption|DataMember|Width|Visible|FormatString|TextAlignment
 ' Only Key is needed: Caption defaults to Key, Width 0 = automatic (otherwise relative weight),
@@ -284,20 +283,10 @@ Namespace Janus.Windows.GridEX
             End Get
         End Property
 
-        Public ReadOnly Property Cells(chiave As String) As GridEXCell
-            Get
-                Return New GridEXCell(Me, Griglia.RootTable.Columns(chiave).Index)
-            End Get
-        End Property
-
         Public Sub BeginEdit()
         End Sub
 
         Public Sub EndEdit()
-        End Sub
-
-        Public Sub Delete()
-            DataRow.Delete()
         End Sub
     End Class
 
@@ -455,11 +444,6 @@ Namespace Janus.Windows.GridEX
 
         Public Sub ClearItems()
             If interna Then tabella.Rows.Clear()
-        End Sub
-
-        ' Deletes the current row (its DataRow is marked deleted).
-        Public Sub Delete()
-            If _riga >= 0 AndAlso _riga < righe.Count Then righe(_riga).Delete()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
