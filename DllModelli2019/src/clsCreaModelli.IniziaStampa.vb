@@ -4,7 +4,6 @@ Imports System.Windows.Forms
 Imports ADODB
 Imports PDFCreatorPilotLib
 Imports PDFCreatorPilotLib.PDFCreatorPilot
-Imports System.Object
 Partial Public Class clsCreaModelli
 
     ''' <summary>
@@ -40,8 +39,6 @@ Partial Public Class clsCreaModelli
 
 
         PathModelli = Path
-
-        IDs = Idc
         Call ChiediData()
 
         Call ApriDataBase(ConnessioneVista)
@@ -98,7 +95,7 @@ Partial Public Class clsCreaModelli
 
 
             rsStampa.Open("SELECT * FROM M_INTRA_FRONTESPIZIO " & _
-                    "WHERE ID=" & vIdSql & "", Base, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
+                    "WHERE ID=" & vIdSql, Base, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
 
             ' With no cover row, every cover cell stays empty and vTipo stays blank, which leads
             ' to the "Nessun dato trovato" message below.

@@ -34,7 +34,7 @@ Partial Public Class clsCreaModelli
         ' Rotation applies to every later ShowTextAt call, so each value reads vertically. For
         ' this reason x picks the period column and y picks the field row. Columns sit about
         ' 26 points apart, for example 233, 260 and 286 for the three months.
-        doc.TextAngle() = 90
+        doc.TextAngle = 90
 
         'Nome
         doc.ShowTextAt(140, 640, Dato(1))

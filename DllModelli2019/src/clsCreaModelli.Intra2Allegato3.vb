@@ -1,5 +1,4 @@
 Imports PDFCreatorPilotLib
-Imports System.Security.Cryptography
 
 Partial Public Class clsCreaModelli
 
@@ -27,7 +26,7 @@ Partial Public Class clsCreaModelli
 
 
         doc.SetLicenseData("Example Licensee", "LICENSE-KEY-PLACEHOLDER")
-        doc.Open(PathModelli & "\" & "AllegatoVIII.pdf")
+        doc.Open(PathModelli & "\AllegatoVIII.pdf")
 
         ' AddFont returns the index that UseFont expects; every value below is written in this
         ' font at size 8.

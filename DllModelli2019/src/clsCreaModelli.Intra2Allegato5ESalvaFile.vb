@@ -329,7 +329,6 @@ Partial Public Class clsCreaModelli
             Progre = Strings.Replace(Progre, "\", "")
             Progre = Strings.Replace(Progre, ":", "")
             Progre = Strings.Replace(Progre, ".", "")
-            Progre = Strings.Replace(Progre, ".", "")
             Progre = Strings.Replace(Progre, " ", "")
             Progre = Trim(Progre)
             Progre = Progre & "PDF00.pdf"

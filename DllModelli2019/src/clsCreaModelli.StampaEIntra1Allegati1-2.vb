@@ -17,7 +17,6 @@ Partial Public Class clsCreaModelli
         I = 1
         PrimaParte = ""
         Secondaparte = ""
-        NomeTemp = NomeFile
         ' With no name given, the output goes to intra.pdf on the desktop, then through the same
         ' free-name search.
         If Len(NomeFile) = 0 Then
@@ -59,12 +58,6 @@ Partial Public Class clsCreaModelli
             PDFPrincipale.SaveToFile(NomeFile, False)
             FrmL.Close()
             FrmL.Dispose()
-            For I = 0 To FrmL.lstvLista.Items.Count - 1
-                Try
-                Catch ex As Exception
-
-                End Try
-            Next
 
             ' UseShellExecute opens the PDF in whatever program the system links to .pdf. If that
             ' fails, the saved path is shown instead.

@@ -2,7 +2,6 @@ Imports System.IO
 Imports ADODB
 Partial Public Class clsCreaModelli
     Private PDFPrincipale As PDFCreatorPilotLib.PDFDocument4 = Nothing
-    Private IDs As String = ""
     ''' <summary>
     ''' Nothing when TEMP is not defined in the environment.
     ''' </summary>

@@ -192,7 +192,6 @@ Public Class frmINTRA2Quater
         ':!+-----------------------------------------------------------------------------------------------!!
         '**************************************************************************************************
         Dim rsStato As New ADODB.Recordset
-        Dim bEsito As Boolean = False
 
         On Error GoTo ControllaDatiErr
         ' The result starts as True so each check only has to set False and exit. An error sent to

@@ -203,7 +203,6 @@ Public Class frmImportaCSV
         ' ODBC driver treats each file in the DBQ folder as a table, so the SELECT can name the
         ' copy directly, and a schema.ini in the same folder applies to it.
         Dim PathTemplate As String = Environment.GetFolderPath(Environment.SpecialFolder.Templates) & "\"
-        Dim PathDirectoryProgramma As String = My.Application.Info.DirectoryPath & "\"
 
         ' One connection and one recordset serve whichever branch runs. Each branch closes both at
         ' the end, or on a column-count mismatch.

@@ -5,7 +5,6 @@ Imports Janus.Windows.UI.CommandBars
 Imports Janus.Windows.CalendarCombo
 Imports Janus.Windows.GridEX
 Imports Janus.Windows.GridEX.EditControls
-Imports System.Security.Permissions
 
 
 Partial Public Class frmModello

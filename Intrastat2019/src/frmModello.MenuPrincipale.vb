@@ -38,8 +38,6 @@ Partial Public Class frmModello
                     ' until it is re-enabled at the end of this block.
                     Me.Enabled = False
                     Cursor.Current = Cursors.WaitCursor
-                    ' Definizione della classe creamodelli
-                    Dim cmod As New clsCreaModelli
                     Cursor.Current = Cursors.WaitCursor
                     ' definizione della stringa di percorso modelli
                     Dim CartellaModelli As String = System.IO.Path.GetDirectoryName(basModulo.PercorsoDtb) + "\Modelli"
@@ -57,7 +55,6 @@ Partial Public Class frmModello
                     Else
                         MsgBox("Modelli non trovati", MsgBoxStyle.Critical, "Controllo:")
                     End If
-                    cmod = Nothing
                     Cursor.Current = Cursors.Default
                     Me.Enabled = True
                 End If

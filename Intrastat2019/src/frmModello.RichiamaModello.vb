@@ -22,10 +22,6 @@ Partial Public Class frmModello
         rsB = New ADODB.Recordset
         rsDasommare = New ADODB.Recordset
 
-        Dim vett(16) As String
-        Dim contatore As Integer
-        Dim importo As Double
-
         Cursor.Current = Cursors.WaitCursor
         Me.Visible = True
 

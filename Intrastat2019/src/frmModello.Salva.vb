@@ -347,7 +347,6 @@ Partial Public Class frmModello
                 Base.Execute("DELETE * FROM M_INTRA_1_QUINQUIES WHERE ID=" & CLng(lblID.Text) & "")
             End If
             If rptcListaQuinquies.RowCount > 0 Then
-                pgbTempo.Maximum = rptcListaQuinquies.RowCount
                 pgbTempo.Maximum = dsQuinquies.Tables("M_INTRA_1_QUINQUIES").Rows.Count
                 pgbTempo.Value = pgbTempo.Minimum
 
@@ -396,7 +395,6 @@ Partial Public Class frmModello
                 Base.Execute("DELETE * FROM M_INTRA_2_BIS WHERE ID=" & CLng(lblID.Text))
             End If
             If rptcListaBis.RowCount > 0 Then
-                pgbTempo.Maximum = rptcListaBis.RowCount
                 pgbTempo.Maximum = dsBis.Tables("M_INTRA_2_BIS").Rows.Count
                 pgbTempo.Value = pgbTempo.Minimum
 
