@@ -95,7 +95,7 @@ Partial Public Class clsCreaModelli
 
 
             rsStampa.Open("SELECT * FROM M_INTRA_FRONTESPIZIO " & _
-                    "WHERE ID=" & vIdSql, Base, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
+                    "WHERE ID=" & vIdSql & "", Base, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
 
             ' With no cover row, every cover cell stays empty and vTipo stays blank, which leads
             ' to the "Nessun dato trovato" message below.
