@@ -38,7 +38,6 @@ Partial Public Class frmModello
                     ' until it is re-enabled at the end of this block.
                     Me.Enabled = False
                     Cursor.Current = Cursors.WaitCursor
-                    Cursor.Current = Cursors.WaitCursor
                     ' definizione della stringa di percorso modelli
                     Dim CartellaModelli As String = System.IO.Path.GetDirectoryName(basModulo.PercorsoDtb) + "\Modelli"
                     ' Inizializzazione stampa passando IdModello e nomeutente
